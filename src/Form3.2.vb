@@ -25,7 +25,7 @@ Partial Public Class Form3
     Friend WithEvents RadioButton32 As System.Windows.Forms.RadioButton
     Friend WithEvents CheckBox30 As System.Windows.Forms.CheckBox
 
-    Private Sub Form3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If CheckBox2.Checked = True Then
             ' KeyData includes modifier keys, so Shift+F1 and similar do not match. CheckBox2
             ' takes precedence over CheckBox8.

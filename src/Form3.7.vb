@@ -198,7 +198,7 @@ Partial Public Class Form3
                             If CheckBox33.Checked = True OrElse (Icon_Hen_No = UBound(strIcon, 2) AndAlso Me.Cursor <> Cursors.Default) Then
                                 If Panel7.Visible = False AndAlso (Icon_Hen_No <> UBound(strIcon, 2) OrElse Me.Cursor = Cursors.Default) Then
 
-                                    e.Graphics.DrawRectangle(Pens.Blue, y, strIcon(2, a1), strIcon(8, a1), strIcon(9, a1))
+                                    e.Graphics.DrawRectangle(Pens.Blue, y, CInt(strIcon(2, a1)), CInt(strIcon(8, a1)), CInt(strIcon(9, a1)))
                                     e.Graphics.DrawString("(" & a1 & ")" & Dir(strIcon(0, a1)), Fo2, Brushes.Blue, y + 10, CInt(strIcon(2, a1)) + 10)
                                 End If
 
@@ -266,7 +266,7 @@ Partial Public Class Form3
 
                                 ' Eraser mode: every placed icon gets a red box with its index and
                                 ' file name.
-                                e.Graphics.DrawRectangle(Pens.Red, y, strIcon(2, a1), strIcon(8, a1), strIcon(9, a1))
+                                e.Graphics.DrawRectangle(Pens.Red, y, CInt(strIcon(2, a1)), CInt(strIcon(8, a1)), CInt(strIcon(9, a1)))
                                 e.Graphics.DrawString("(" & a1 & ")" & Dir(strIcon(0, a1)), Fo2, Brushes.Red, y + 10, CInt(strIcon(2, a1)) + 10)
 
                             End If
@@ -336,10 +336,10 @@ Partial Public Class Form3
                     If CheckBox21.Checked = True Then
                         ' A negative width draws the image mirrored. Starting at +w/2 keeps the
                         ' mirrored image centred on the cursor.
-                        e.Graphics.DrawImage(newPic, (icon_w) / 2, (0 - icon_h) / 2, 0 - icon_w, icon_h)
+                        e.Graphics.DrawImage(newPic, CInt((icon_w) / 2), CInt((0 - icon_h) / 2), 0 - icon_w, icon_h)
 
                     Else
-                        e.Graphics.DrawImage(newPic, (0 - icon_w) / 2, (0 - icon_h) / 2, icon_w, icon_h)
+                        e.Graphics.DrawImage(newPic, CInt((0 - icon_w) / 2), CInt((0 - icon_h) / 2), icon_w, icon_h)
                     End If
 
                     ' Reset so later drawing on this Graphics is not rotated.
@@ -391,9 +391,9 @@ Partial Public Class Form3
                                     e.Graphics.FillEllipse(Brushes.HotPink, CInt(strMoji(1, m1)) - 8, CInt(strMoji(2, m1)) - 8, 16, 16)
                                     Dim moji_len As Int16
                                     moji_len = strMoji(0, m1).Length
-                                    e.Graphics.DrawRectangle(p3, CInt(strMoji(1, m1)) - CInt(strMoji(4, m1)), CInt(strMoji(2, m1)) - CInt(strMoji(4, m1)), Val(strMoji(4, m1)) * mojiSize * moji_len, Val(strMoji(4, m1)) * mojiSize)
+                                    e.Graphics.DrawRectangle(p3, CInt(strMoji(1, m1)) - CInt(strMoji(4, m1)), CInt(strMoji(2, m1)) - CInt(strMoji(4, m1)), CSng(Val(strMoji(4, m1)) * mojiSize * moji_len), CSng(Val(strMoji(4, m1)) * mojiSize))
 
-                                    e.Graphics.DrawRectangle(Pens.Red, CInt(strMoji(1, m1)) - CInt(strMoji(4, m1)) + 3, CInt(strMoji(2, m1)) - CInt(strMoji(4, m1)) + 3, Val(strMoji(4, m1)) * mojiSize * moji_len - 6, Val(strMoji(4, m1)) * mojiSize - 6)
+                                    e.Graphics.DrawRectangle(Pens.Red, CInt(strMoji(1, m1)) - CInt(strMoji(4, m1)) + 3, CInt(strMoji(2, m1)) - CInt(strMoji(4, m1)) + 3, CSng(Val(strMoji(4, m1)) * mojiSize * moji_len - 6), CSng(Val(strMoji(4, m1)) * mojiSize - 6))
 
                                     Dim x As Int32
                                     Dim y As Int32
@@ -415,8 +415,8 @@ Partial Public Class Form3
                                         For m2 As Int32 = 0 To UBound(strMoji, 2)
                                             If strMoji(7, m2) = moji_Hen_setNO AndAlso m2 <> moji_Hen_No AndAlso strMoji(5, m2) = "0" Then
                                                 '指定番号と違う場合赤枠
-                                                e.Graphics.DrawRectangle(p3, CInt(strMoji(1, m2)) - CInt(strMoji(4, m2)) + x, CInt(strMoji(2, m2)) - CInt(strMoji(4, m2)) + y, Val(strMoji(4, m2)) * mojiSize * moji_len, Val(strMoji(4, m2)) * mojiSize)
-                                                e.Graphics.DrawRectangle(Pens.Red, CInt(strMoji(1, m2)) - CInt(strMoji(4, m2)) + x + 3, CInt(strMoji(2, m2)) - CInt(strMoji(4, m2)) + y + 3, Val(strMoji(4, m2)) * mojiSize * moji_len - 6, Val(strMoji(4, m2)) * mojiSize - 6)
+                                                e.Graphics.DrawRectangle(p3, CInt(strMoji(1, m2)) - CInt(strMoji(4, m2)) + x, CInt(strMoji(2, m2)) - CInt(strMoji(4, m2)) + y, CSng(Val(strMoji(4, m2)) * mojiSize * moji_len), CSng(Val(strMoji(4, m2)) * mojiSize))
+                                                e.Graphics.DrawRectangle(Pens.Red, CInt(strMoji(1, m2)) - CInt(strMoji(4, m2)) + x + 3, CInt(strMoji(2, m2)) - CInt(strMoji(4, m2)) + y + 3, CSng(Val(strMoji(4, m2)) * mojiSize * moji_len - 6), CSng(Val(strMoji(4, m2)) * mojiSize - 6))
 
                                             End If
                                         Next

@@ -49,7 +49,7 @@ Partial Public Class Form3
     ''' Answering No cancels the close and skips everything below, including the colour save and the
     ''' disposal of PictureBox1.
     ''' </summary>
-    Private Sub Form3_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form3_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         Form1.f3_OPen = False
         If f3_datasaveFL Then
@@ -76,7 +76,7 @@ Partial Public Class Form3
 
     End Sub
 
-    Private Sub Form3_Load(sender As Object, e As System.EventArgs)
+    Private Sub Form3_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         ' On a 1080-pixel-high screen the window is 1045 pixels high.
         Dim myHeight As Integer = Screen.PrimaryScreen.Bounds.Height - 35  ' タスクバーの分の余白を空ける
