@@ -195,11 +195,11 @@ Partial Public Class Form3
                 ' chosen name, overwriting any file there.
                 If kakutyou = "jpg" Then
                     If CheckBox63.Checked = True Then
-                        bm.Save(Form1.myPath & "\data\bmp1.gif", System.Drawing.Imaging.ImageFormat.Gif)
+                        bm.Save((Form1.myPath & "\data\bmp1.gif").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Gif)
 
                         My.Computer.FileSystem.MoveFile(Form1.myPath & "\data\bmp1.gif", SaveFileDialog1.FileName, True)
                     Else
-                        bm.Save(Form1.myPath & "\data\bmp1.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                        bm.Save((Form1.myPath & "\data\bmp1.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
                         My.Computer.FileSystem.MoveFile(Form1.myPath & "\data\bmp1.jpg", SaveFileDialog1.FileName, True)
                     End If
@@ -210,11 +210,11 @@ Partial Public Class Form3
                         ' output.
                         bm.MakeTransparent(Color.White)
                     End If
-                    bm.Save(Form1.myPath & "\data\bmp1.png", System.Drawing.Imaging.ImageFormat.Png)
+                    bm.Save((Form1.myPath & "\data\bmp1.png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
                     My.Computer.FileSystem.MoveFile(Form1.myPath & "\data\bmp1.png", SaveFileDialog1.FileName, True)
                 ElseIf kakutyou = "gif" Then
-                    bm.Save(Form1.myPath & "\data\bmp1.gif", System.Drawing.Imaging.ImageFormat.Gif)
+                    bm.Save((Form1.myPath & "\data\bmp1.gif").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Gif)
 
                     My.Computer.FileSystem.MoveFile(Form1.myPath & "\data\bmp1.gif", SaveFileDialog1.FileName, True)
                 End If

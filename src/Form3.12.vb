@@ -191,10 +191,10 @@ Partial Public Class Form3
                     If gz = ".png" Then
                         ' The image is written to a fixed working file and then moved. That
                         ' working file name is reused on every save.
-                        bmp1.Save(Form1.myPath & "\color\bmp1.png", System.Drawing.Imaging.ImageFormat.Png)
+                        bmp1.Save((Form1.myPath & "\color\bmp1.png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                         File.Move(Form1.myPath & "\color\bmp1.png", SaveFileDialog1.FileName)
                     ElseIf gz = ".gif" Then
-                        bmp1.Save(Form1.myPath & "\color\bmp1.gif", System.Drawing.Imaging.ImageFormat.Gif)
+                        bmp1.Save((Form1.myPath & "\color\bmp1.gif").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Gif)
                         File.Move(Form1.myPath & "\color\bmp1.gif", SaveFileDialog1.FileName)
                     End If
                     bmp1.Dispose()

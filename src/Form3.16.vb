@@ -61,12 +61,12 @@ Partial Public Class Form3
             End If
         Next
 
-        im1 = New Bitmap(motofile)
+        im1 = New Bitmap(motofile.Replace("\"c, IO.Path.DirectorySeparatorChar))
         im2 = New Bitmap(im1, CInt(strIcon(8, _no)), CInt(strIcon(9, _no)))
         strHen_name = System.IO.Path.GetFileNameWithoutExtension(motofile)
         ' The working copy is always PNG. The change_N files inherit its extension, which Button70
         ' relies on when it reads change_N.png.
-        im2.Save(Form1.myPath & "\data\henshu_tmp\" & strHen_name & ".png", ImageFormat.Png)
+        im2.Save((Form1.myPath & "\data\henshu_tmp\" & strHen_name & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), ImageFormat.Png)
         Hen_gazou_name = Form1.myPath & "\data\henshu_tmp\" & strHen_name & ".png"
 
         ' Disposing releases the lock on motofile, and the working copy is complete before strIcon
@@ -105,7 +105,7 @@ Partial Public Class Form3
         Else
             strMoto_gazou = Form1.myPath & "\data\henshu_tmp\" & "change_" & _repeat & strExt
         End If
-        im1 = New Bitmap(strMoto_gazou)
+        im1 = New Bitmap(strMoto_gazou.Replace("\"c, IO.Path.DirectorySeparatorChar))
         '----------------------------------------------------------
         Try
             If CheckBox46.Checked = True Then
@@ -342,7 +342,7 @@ Partial Public Class Form3
             '------------------------------------------------
             '-------------------------------------------------
             _repeat = _repeat + 1
-            im1.Save(Form1.myPath & "\data\henshu_tmp\" & "change_" & _repeat & strExt)
+            im1.Save((Form1.myPath & "\data\henshu_tmp\" & "change_" & _repeat & strExt).Replace("\"c, IO.Path.DirectorySeparatorChar))
             im1.Dispose()
             strIcon(0, _no) = Form1.myPath & "\data\henshu_tmp\" & "change_" & _repeat & strExt
             s_Gazou()
@@ -359,8 +359,8 @@ Partial Public Class Form3
     End Sub
     ''' <summary>
     ''' Reset points the entry back at the working copy and deletes every other file in the folder.
-    ''' The comparison works because GetFiles returns paths built from the same myPath prefix as
-    ''' Hen_gazou_name.
+    ''' Both sides of the comparison are brought to the host's separator, since GetFiles may join
+    ''' the folder and the file name with another separator than Hen_gazou_name holds.
     ''' </summary>
     Private Sub Button75_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button75.Click
         Dim tmp_file As String
@@ -369,7 +369,7 @@ Partial Public Class Form3
             strIcon(0, _no) = Hen_gazou_name
             myFiles = System.IO.Directory.GetFiles(Form1.myPath & "\data\henshu_tmp")
             For Each tmp_file In myFiles
-                If tmp_file <> Hen_gazou_name Then
+                If tmp_file.Replace("\"c, IO.Path.DirectorySeparatorChar) <> Hen_gazou_name.Replace("\"c, IO.Path.DirectorySeparatorChar) Then
                     File.Delete(tmp_file)
                 End If
             Next
@@ -405,7 +405,7 @@ Partial Public Class Form3
         For Each tmp_file In myFiles
             ' In VB, + binds tighter than &, so this names change_(_repeat+1), the file being
             ' undone.
-            If tmp_file = Form1.myPath & "\data\henshu_tmp\" & "change_" & _repeat + 1 & strExt Then
+            If tmp_file.Replace("\"c, IO.Path.DirectorySeparatorChar) = (Form1.myPath & "\data\henshu_tmp\" & "change_" & _repeat + 1 & strExt).Replace("\"c, IO.Path.DirectorySeparatorChar) Then
                 File.Delete(tmp_file)
             End If
         Next
@@ -474,9 +474,9 @@ Partial Public Class Form3
             strName2 = strName3 & "\" & strName & "_" & intPlace + 1 & ".png"
             strMoto_gazou = Form1.myPath & "\data\henshu_tmp\" & "change_" & _repeat & ".png"
 
-            im1 = New Bitmap(strMoto_gazou)
+            im1 = New Bitmap(strMoto_gazou.Replace("\"c, IO.Path.DirectorySeparatorChar))
 
-            im1.Save(strName2, ImageFormat.Png)
+            im1.Save(strName2.Replace("\"c, IO.Path.DirectorySeparatorChar), ImageFormat.Png)
             im1.Dispose()
             ' With an upper bound of 0, loops that start at 1 see no selected entries after
             ' saving.

@@ -39,7 +39,7 @@ Partial Public Class Form3
                     ' New Bitmap(path) keeps the file locked until it is disposed, so only the
                     ' size is read here and the bitmap is released at once; otherwise the delete
                     ' button could not remove this file while the form is open.
-                    bmp = New Bitmap(str)
+                    bmp = New Bitmap(str.Replace("\"c, IO.Path.DirectorySeparatorChar))
                     hikeiSam(1, kosuu) = bmp.Width
                     hikeiSam(2, kosuu) = bmp.Height
                     bmp.Dispose()
@@ -77,7 +77,7 @@ Partial Public Class Form3
 
             For W1 = 0 To kosuu - 1
                 Dim bmp1 As Bitmap
-                bmp1 = New Bitmap(hikeiSam(0, W1))
+                bmp1 = New Bitmap(hikeiSam(0, W1).Replace("\"c, IO.Path.DirectorySeparatorChar))
 
                 ' The image is fitted into a 45 x 45 box keeping its aspect ratio and centred on
                 ' the short side; 200 x 100 gives 45 x 22 (CInt rounds 22.5 to even) with a top

@@ -330,7 +330,7 @@ L1111:
                     ReDim Preserve mySamunaile(3, bufa)
                     mySamunaile(0, bufa) = retFileName
 
-                    sImg = New Bitmap(retFileName)
+                    sImg = New Bitmap(retFileName.Replace("\"c, IO.Path.DirectorySeparatorChar))
                     mySamunaile(1, bufa) = sImg.Width
                     mySamunaile(2, bufa) = sImg.Height
                     mySamunaile(3, bufa) = shshinFL
@@ -370,7 +370,7 @@ L1111:
             myFont = New Font("MS UI Gothic", 8)
 
             For p = 0 To bufa - 1
-                myImg = New Bitmap(mySamunaile(0, p))
+                myImg = New Bitmap(mySamunaile(0, p).Replace("\"c, IO.Path.DirectorySeparatorChar))
                 sImgFile = Dir(mySamunaile(0, p), FileAttribute.Normal)
                 sImgFile = Strings.Left(sImgFile, 8)
 

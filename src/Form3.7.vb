@@ -306,7 +306,7 @@ Partial Public Class Form3
                         If File.Exists(pname) = False Then Exit Sub
                     End If
                     Dim picX As Bitmap
-                    picX = New Bitmap(pname)
+                    picX = New Bitmap(pname.Replace("\"c, IO.Path.DirectorySeparatorChar))
                     If CheckBox34.Checked = True AndAlso CheckBox20.Checked = False Then
                         icon_w = picX.Width * icon_Kakudai
                         icon_h = picX.Height * icon_Kakudai * ic_tate_Kakudai
@@ -1490,7 +1490,7 @@ c_pp:
                                     Else
 
                                         Dim bmp2 As Bitmap
-                                        bmp2 = New Bitmap(Form1.myPath & "\zukei\sph\" & Label106.Text & ".png")
+                                        bmp2 = New Bitmap((Form1.myPath & "\zukei\sph\" & Label106.Text & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
 
                                         Dim newPic As Bitmap
                                         newPic = New Bitmap(bmp2, Val(ComboBox3.Text) * necho_mojisize, Val(ComboBox3.Text) * necho_mojisize)
@@ -1680,12 +1680,12 @@ c_am:
                                         ' later crop does not write over a file that is still
                                         ' open.
                                         enSuu = enSuu + 1
-                                        newImg.Save(Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                        newImg.Save((Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                                         Dim image3, image4 As Image
-                                        image3 = System.Drawing.Image.FromFile(Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png")
+                                        image3 = System.Drawing.Image.FromFile((Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
                                         image4 = CropToCircle(image3)
-                                        image4.Save(Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png", System.Drawing.Imaging.ImageFormat.Png)
-                                        newImg = New Bitmap(Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png")
+                                        image4.Save((Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
+                                        newImg = New Bitmap((Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
 
                                     End If
                                     ' A copy of newImg is drawn, so newImg can be disposed on the
@@ -1741,12 +1741,12 @@ c_am:
                                     newG.InterpolationMode = InterpolationMode.HighQualityBicubic
                                     If CheckBox62.Checked = True Then
                                         enSuu = enSuu + 1
-                                        newImg.Save(Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                        newImg.Save((Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                                         Dim image3, image4 As Image
-                                        image3 = System.Drawing.Image.FromFile(Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png")
+                                        image3 = System.Drawing.Image.FromFile((Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
                                         image4 = CropToCircle(image3)
-                                        image4.Save(Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png", System.Drawing.Imaging.ImageFormat.Png)
-                                        newImg = New Bitmap(Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png")
+                                        image4.Save((Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
+                                        newImg = New Bitmap((Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
                                     End If
 
                                     newG.DrawImage(New Bitmap(newImg), 0, 0)

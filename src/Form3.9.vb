@@ -70,7 +70,7 @@ Partial Public Class Form3
                             MessageBox.Show(Dir(strIcon(0, i)) + "のファイルが見つかりませんでした。スキップします")
                         Else
 
-                            Dim icon_img As Bitmap = New Bitmap(strIcon(0, i))
+                            Dim icon_img As Bitmap = New Bitmap(strIcon(0, i).Replace("\"c, IO.Path.DirectorySeparatorChar))
                             Dim ko_Icon As Bitmap
                             Dim xa As Single
                             ko_Icon = New Bitmap(icon_img, CInt(strIcon(8, i)), CInt(strIcon(9, i)))
@@ -498,7 +498,7 @@ skip_Shadow:
                                 Dim f_fLag As Boolean = System.IO.File.Exists(My.Forms.Form1.myPath & "\zukei\sph\" & moji_style1(2) & ".png")
                                 If f_fLag = False Then
                                 Else
-                                    Dim myImg1 As Bitmap = New Bitmap(My.Forms.Form1.myPath & "\zukei\sph\" & moji_style1(2) & ".png")
+                                    Dim myImg1 As Bitmap = New Bitmap((My.Forms.Form1.myPath & "\zukei\sph\" & moji_style1(2) & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
                                     Dim myImg11 As Bitmap = New Bitmap(myImg1, CInt(Val(strMoji(4, i)) * my_jyoutai_ahu), CInt(Val(strMoji(4, i)) * my_jyoutai_ahu))
                                     ' TileFlipXY mirrors neighbouring tiles so tile edges meet
                                     ' without seams.
@@ -570,7 +570,7 @@ icon_Ue:
                         MessageBox.Show(Dir(strIcon(0, i)) + "のファイルが見つかりませんでした。スキップします")
                     Else
 
-                        Dim icon_img As Bitmap = New Bitmap(strIcon(0, i))
+                        Dim icon_img As Bitmap = New Bitmap(strIcon(0, i).Replace("\"c, IO.Path.DirectorySeparatorChar))
                         Dim ko_Icon As Bitmap
                         ko_Icon = New Bitmap(icon_img, CInt(strIcon(8, i)), CInt(strIcon(9, i)))
 

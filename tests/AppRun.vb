@@ -2,6 +2,8 @@ Imports System.IO
 Imports System.Threading
 Imports Banner_Gazou
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts the program the way its start does: Form1, the main form, opens Form3 on a UI thread
 ''' with its own message loop. The data root is a fresh copy of the one the build ships.
@@ -54,6 +56,7 @@ Public Module AppRun
                                 Catch ex As Exception
                                     failure = ex
                                 End Try
+                                If Not f3.IsDisposed AndAlso f3.f3_datasaveFL Then AnswerDialogs("Yes")
                                 If Not f3.IsDisposed Then f3.Close()
                                 If Not f1.IsDisposed Then f1.Close()
                             End Sub, MethodInvoker))
@@ -66,8 +69,67 @@ Public Module AppRun
             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
-        If Not t.Join(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("the program did not end")
+        If Not t.Join(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("the program did not end")
         If failure IsNot Nothing Then Throw New Exception("UI thread: " & failure.ToString(), failure)
     End Sub
+
+End Module
+
+''' <summary>Input the way a user gives it: mouse events on a control, answers to dialogs.</summary>
+Public Module UserInput
+
+    ''' <summary>Raises MouseMove, MouseDown or MouseUp ("Move", "Down", "Up") on a control at (x, y).</summary>
+    Public Sub Mouse(c As Control, kind As String, x As Integer, y As Integer, Optional button As MouseButtons = MouseButtons.Left)
+        Dim m As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouse" & kind, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        m.Invoke(c, New Object() {New MouseEventArgs(button, If(kind = "Move", 0, 1), x, y, 0)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A click of the mouse at (x, y): move, press, release.</summary>
+    Public Sub Click(c As Control, x As Integer, y As Integer)
+        Mouse(c, "Move", x, y) : Mouse(c, "Down", x, y) : Mouse(c, "Up", x, y)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next modal dialogs in order, as a user would: each answer is the caption of the
+    ''' button to press ("Yes", "No", "OK", "Cancel", ...), or for a file dialog "file:" and the
+    ''' path to type before pressing its accept button. Returns the captions of the dialogs seen.
+    ''' </summary>
+    Public Function AnswerDialogs(ParamArray answers() As String) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim queue As New Queue(Of String)(answers)
+        Dim done As New HashSet(Of Form)
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If Not f.Modal OrElse done.Contains(f) OrElse Not f.Visible Then Continue For
+                    If queue.Count = 0 Then timer.Stop() : Return
+                    done.Add(f)
+                    seen.Add(f.Text & ": " & String.Join(" ", AllControls(f).OfType(Of Label)().Select(Function(l) l.Text)))
+                    Dim answer As String = queue.Dequeue()
+                    Dim press As String = answer
+                    If answer.StartsWith("file:") Then
+                        Dim box As Control = AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                        box.Text = answer.Substring(5)
+                        press = Nothing
+                    End If
+                    Dim buttons = AllControls(f).OfType(Of Button)().Where(Function(b) b.Visible AndAlso b.Enabled).ToList()
+                    Dim target As Button = If(press Is Nothing,
+                        buttons.FirstOrDefault(Function(b) b Is f.AcceptButton OrElse b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open"),
+                        buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "").Equals(press, StringComparison.OrdinalIgnoreCase)))
+                    If target Is Nothing Then Throw New InvalidOperationException("no button " & answer & " in " & seen.Last())
+                    target.PerformClick()
+                    If queue.Count = 0 Then timer.Stop()
+                    Return
+                Next
+            End Sub
+        timer.Start()
+        Return seen
+    End Function
+
+    Private Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) New Control() {x}.Concat(AllControls(x)))
+    End Function
 
 End Module
