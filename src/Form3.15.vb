@@ -673,6 +673,10 @@ Partial Public Class Form3
                 ReDim strIcon(13, 0)
                 _repeat = 0     'データ初期値
                 CheckBox2.Checked = True    '原図 表示開始
+                Icon_On = True
+                ToolStripButton6.BackColor = Color.HotPink
+                Kiri_On = False
+                ToolStripButton11.BackColor = Color.Purple
                 s_Gazou()   '表示
 
             Else

@@ -484,6 +484,10 @@ Partial Public Class Form3
             _repeat = 0
             cutOn = False
             CheckBox2.Checked = True
+            Icon_On = True
+            ToolStripButton6.BackColor = Color.HotPink
+            Kiri_On = False
+            ToolStripButton11.BackColor = Color.Purple
 
             s_Gazou()
             If CheckBox34.Checked = True Then
