@@ -410,6 +410,23 @@ Partial Public Class Form3
         PictureBox1.Invalidate()
     End Sub
 
+    'パレットをクリック：キャンバスのスポイトと同じく色を拾う
+    Private Sub PictureBox6_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox6.MouseUp
+        PictureBox1_MouseUp(sender, e)
+    End Sub
+
+    '編集色の明るさ　スポイト色(Label80)を -30 で黒、+30 で白へ寄せる
+    Private Sub TrackBar3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar3.Scroll, TrackBar3.ValueChanged
+        Dim c As Color = Label80.BackColor
+        Dim k As Single = Math.Abs(TrackBar3.Value) / 30
+        Dim t As Integer = If(TrackBar3.Value > 0, 255, 0)
+
+        Label155.Text = CStr(TrackBar3.Value)
+        Label154.BackColor = Color.FromArgb(CInt(c.R + (t - c.R) * k), CInt(c.G + (t - c.G) * k), CInt(c.B + (t - c.B) * k))
+        RadioButton66.BackColor = Label154.BackColor      'セットに使う色
+        If RadioButton66.Checked Then Label99.Text = "R: " & Label154.BackColor.R & " G: " & Label154.BackColor.G & " B: " & Label154.BackColor.B
+    End Sub
+
     ''' <summary>
     ''' Converts a hue in degrees (0 to under 360), with saturation and brightness in 0..1, to RGB.
     ''' Chroma is the strongest channel, X is the middle one, and m lifts all three.

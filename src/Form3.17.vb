@@ -4,8 +4,8 @@ Partial Public Class Form3
 
     ''' <summary>
     ''' Copies the colour of whichever of RadioButton66-68 is checked into a column of color_Data.
-    ''' set_N 1 to 6 fill columns 0 to 5, 12 fills column 7, and 13 and 14 fill column 6. Any other
-    ''' value stores nothing and only redraws.
+    ''' set_N 1 to 6 fill columns 0 to 5, 12 fills column 7, 13 fills column 6, and 14 sets the
+    ''' gradient colour (Label50) only. Any other value stores nothing and only redraws.
     ''' </summary>
     Private Sub s_hosoku_set(ByVal set_N As Short)        '文字描画色の設定
         Dim i_R As Short
@@ -99,13 +99,6 @@ Partial Public Class Form3
             MessageBox.Show("選択色を影色にセットしました")
 
         ElseIf set_N = 14 Then
-            color_Data(0, 6) = i_R
-            color_Data(1, 6) = i_G
-            color_Data(2, 6) = i_B
-            color_R1 = i_R
-            color_G1 = i_G
-            color_B1 = i_B
-
             Label50.BackColor = Color.FromArgb(255, i_R, i_G, i_B)
             Label160.BackColor = Color.FromArgb(255, i_R, i_G, i_B)
 

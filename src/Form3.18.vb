@@ -538,7 +538,7 @@ Partial Public Class Form3
 
         Dim mX As Integer = e.X
         Dim mY As Integer = e.Y
-
+        Dim bitmap As Bitmap = CType(PictureBox5.Image, Bitmap)     '色相パレット（共有の bitmap はスポイトのパレットに替わる）
 
         ' Mouse coordinates are used as bitmap pixel coordinates; clicks outside the bitmap are
         ' ignored, but the preview is still redrawn.

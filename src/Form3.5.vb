@@ -21,7 +21,7 @@ Partial Public Class Form3
             TrackBar3.Value = 0 '透過率０
 
             'リサイズのnothing時は無問題だが、切り取りが存在する場合　bmpがエラーの時ある（プロパティひっくり返すと解消）
-            Dim bmp As Bitmap = CType(PictureBox1.Image, Bitmap)
+            Dim bmp As Bitmap = CType(CType(sender, PictureBox).Image, Bitmap)     'PictureBox1 か、パレットの PictureBox6
             ' e.X and e.Y are used directly as bitmap pixel coordinates, so the image has to sit
             ' unscaled at the control's top-left corner. GetPixel throws for points outside the
             ' bitmap, and a release after dragging off the control gives such points. The image

@@ -54,9 +54,12 @@ Module Module2
         color_R3 = color_Data(0, 8) : color_G3 = color_Data(1, 8) : color_B3 = color_Data(2, 8)
     End Sub
 
-    ''' <summary>color_Data を色プリセットファイルへ書き戻す。</summary>
+    ''' <summary>color_Data を色プリセットファイルへ書き戻す。影色・縁色・変換色は今の color_R1.. から。</summary>
     Public Sub color_write()
         Dim lines(2) As String
+        color_Data(0, 6) = color_R1 : color_Data(1, 6) = color_G1 : color_Data(2, 6) = color_B1
+        color_Data(0, 7) = color_R2 : color_Data(1, 7) = color_G2 : color_Data(2, 7) = color_B2
+        color_Data(0, 8) = color_R3 : color_Data(1, 8) = color_G3 : color_Data(2, 8) = color_B3
         For i As Integer = 0 To 2
             Dim v(8) As String
             For j As Integer = 0 To 8

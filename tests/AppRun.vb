@@ -2,6 +2,9 @@ Imports System.IO
 Imports System.Threading
 Imports Banner_Gazou
 
+' One program at a time: its Module2 state is shared, and Mono's printer list breaks when two Form3s load at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts the program the way its start does: Form1, the main form, opens Form3 on a UI thread
 ''' with its own message loop. The data root is a fresh copy of the one the build ships.
@@ -36,13 +39,19 @@ Public Module AppRun
     ''' </summary>
     Public Sub RunApp(root As String, body As Action(Of Form3))
         Dim failure As Exception = Nothing
+        Dim ran As Boolean = False
         Dim t As New Thread(
             Sub()
                 Try
                     Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
                 Catch
                 End Try
-                Dim f1 As Form1 = CType(DefaultForm("Form1"), Form1)
+                Dim f1 As Form1
+                Try
+                    f1 = CType(DefaultForm("Form1"), Form1)     'throws when the X display cannot be opened
+                Catch ex As Exception
+                    failure = ex : Return
+                End Try
                 f1.myPath = root
                 AddHandler f1.Shown,
                     Sub()
@@ -50,6 +59,7 @@ Public Module AppRun
                             Sub()
                                 Dim f3 As Form3 = CType(DefaultForm("Form3"), Form3)
                                 Try
+                                    ran = True
                                     body(f3)
                                 Catch ex As Exception
                                     failure = ex
@@ -68,6 +78,7 @@ Public Module AppRun
         t.Start()
         If Not t.Join(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("the program did not end")
         If failure IsNot Nothing Then Throw New Exception("UI thread: " & failure.ToString(), failure)
+        If Not ran Then Throw New Exception("the program ended before the test body ran")
     End Sub
 
 End Module
