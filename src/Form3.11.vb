@@ -485,8 +485,8 @@ Partial Public Class Form3
             Exit Sub
         End If
         If CheckBox5.Checked Then
-            ' Turning on is refused while back_Cange_FL is False and there is text.
-            If back_Cange_FL = False AndAlso RichTextBox1.Text <> "" Then
+            ' Turning on is refused while back_Cange_FL is False and there is no text.
+            If back_Cange_FL = False AndAlso RichTextBox1.Text = "" Then
                 CheckBox5.Checked = False : Exit Sub
             End If
 

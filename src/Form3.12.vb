@@ -678,7 +678,7 @@ Partial Public Class Form3
             Next
             moji_Henido_y = moji_Henido_y - NumericUpDown18.Value
         Else
-            strMoji(2, moji_Hen_No) = CInt(Label47.Text) - NumericUpDown18.Value
+            strMoji(2, moji_Hen_No) = CInt(Label47.Text)
         End If
 
         s_Gazou()
@@ -697,7 +697,7 @@ Partial Public Class Form3
             Next
             moji_Henido_y = moji_Henido_y + NumericUpDown18.Value
         Else
-            strMoji(2, moji_Hen_No) = CInt(Label47.Text) + NumericUpDown18.Value
+            strMoji(2, moji_Hen_No) = CInt(Label47.Text)
         End If
 
         s_Gazou()
@@ -718,7 +718,7 @@ Partial Public Class Form3
             Next
             moji_Henido_x = moji_Henido_x - NumericUpDown18.Value
         Else
-            strMoji(1, moji_Hen_No) = CInt(Label46.Text) - NumericUpDown18.Value
+            strMoji(1, moji_Hen_No) = CInt(Label46.Text)
         End If
 
         s_Gazou()
