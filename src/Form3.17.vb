@@ -381,6 +381,42 @@ Partial Public Class Form3
         PictureBox1.Invalidate()
     End Sub
 
+    Private Sub RadioButton29_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton29.CheckedChanged
+        If RadioButton29.Checked = True Then
+            RadioButton29.BackColor = Color.HotPink
+        Else
+            RadioButton29.BackColor = Color.Gainsboro
+        End If
+        PictureBox1.Invalidate()
+    End Sub
+
+    Private Sub RadioButton30_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton30.CheckedChanged
+        If RadioButton30.Checked = True Then
+            RadioButton30.BackColor = Color.HotPink
+        Else
+            RadioButton30.BackColor = Color.Gainsboro
+        End If
+        PictureBox1.Invalidate()
+    End Sub
+
+    Private Sub RadioButton31_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton31.CheckedChanged
+        If RadioButton31.Checked = True Then
+            RadioButton31.BackColor = Color.HotPink
+        Else
+            RadioButton31.BackColor = Color.Gainsboro
+        End If
+        ' 正面立体の間は影の濃度を10に、外れたら高さに合わせる（再描画も NumericUpDown21 側）
+        NumericUpDown21_ValueChanged(sender, e)
+    End Sub
+
+    Private Sub Button51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button51.Click
+        If CheckBox11.Checked = True Then
+            CheckBox11.Checked = False
+        Else
+            CheckBox11.Checked = True
+        End If
+    End Sub
+
     Private Sub 編集ONToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         CheckBox33.Checked = True
     End Sub
