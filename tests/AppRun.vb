@@ -2,6 +2,9 @@ Imports System.IO
 Imports System.Threading
 Imports Banner_Gazou
 
+' The program keeps state in Module2 and Mono loads printers in a shared table: one program at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts the program the way its start does: Form1, the main form, opens Form3 on a UI thread
 ''' with its own message loop. The data root is a fresh copy of the one the build ships.
