@@ -129,8 +129,12 @@ Public Class TextTests
                 f3.TabControl2.SelectedIndex = 3
                 Assert.True(f3.CheckBox12.Checked)
                 f3.CheckBox47.Checked = False
-                ClickAt(f3, 100, 100) : ClickAt(f3, 160, 100)
+                ClickAt(f3, 100, 100)
+                f3.Button44.PerformClick() : f3.Button44.PerformClick()
+                f3.PictureBox1.Refresh()
+                ClickAt(f3, 160, 100)
                 Assert.Equal({"A", "B"}, Items(f3).Select(Function(i) f3.strMoji(0, i)))
+                Assert.Equal({"0", "-10"}, Items(f3).Select(Function(i) f3.strMoji(13, i)))
                 f3.Button20.PerformClick()
                 Assert.Equal({"A"}, Items(f3).Select(Function(i) f3.strMoji(0, i)))
                 f3.Button42.PerformClick()
