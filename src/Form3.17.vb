@@ -374,29 +374,12 @@ Partial Public Class Form3
         PictureBox1.Invalidate()
     End Sub
 
-    Private Sub RadioButton29_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton29.CheckedChanged
-        If RadioButton29.Checked = True Then
-            RadioButton29.BackColor = Color.HotPink
+    Private Sub RadioButton29_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton29.CheckedChanged, RadioButton30.CheckedChanged, RadioButton31.CheckedChanged
+        Dim rb As RadioButton = CType(sender, RadioButton)
+        If rb.Checked = True Then
+            rb.BackColor = Color.HotPink
         Else
-            RadioButton29.BackColor = Color.Gainsboro
-        End If
-        PictureBox1.Invalidate()
-    End Sub
-
-    Private Sub RadioButton30_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton30.CheckedChanged
-        If RadioButton30.Checked = True Then
-            RadioButton30.BackColor = Color.HotPink
-        Else
-            RadioButton30.BackColor = Color.Gainsboro
-        End If
-        PictureBox1.Invalidate()
-    End Sub
-
-    Private Sub RadioButton31_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton31.CheckedChanged
-        If RadioButton31.Checked = True Then
-            RadioButton31.BackColor = Color.HotPink
-        Else
-            RadioButton31.BackColor = Color.Gainsboro
+            rb.BackColor = Color.Gainsboro
         End If
         ' 正面立体の間は影の濃度を10に、外れたら高さに合わせる（再描画も NumericUpDown21 側）
         NumericUpDown21_ValueChanged(sender, e)
