@@ -255,6 +255,8 @@ Once2:
 
         Label24.Text = strIcon(1, i)
         Label30.Text = strIcon(2, i)
+        strIcon(3, i) = strIcon(8, i) 'Img_width
+        strIcon(4, i) = strIcon(9, i) 'Img_height
 
         Icon_Henido_x = 0
         Icon_Henido_y = 0

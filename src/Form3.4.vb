@@ -142,7 +142,6 @@ L_2:
                 If base_px + (xy.X - point_Drag.X) * 0.5 < -180 OrElse _
                     base_px + (xy.X - point_Drag.X) * 0.5 > 180 Then Exit Sub
                 strIcon(10, Icon_Hen_No) = CStr(base_px + (xy.X - point_Drag.X) * 0.5)
-                Label57.Text = CStr(base_px + (xy.X - point_Drag.X) * 0.5)
                 f3_startFL = False
                 NumericUpDown37.Value = CDec(base_px + (xy.X - point_Drag.X) * 0.5)
                 f3_startFL = True

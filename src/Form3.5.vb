@@ -101,9 +101,10 @@ Partial Public Class Form3
                     moji_Henido_x = moji_Henido_x + strMoji(1, moji_Hen_No) - base_px
                     moji_Henido_y = moji_Henido_y + strMoji(2, moji_Hen_No) - base_py
                 End If
-                If CheckBox33.Checked = True Then
+                If CheckBox33.Checked = True AndAlso Me.Cursor <> Cursors.SizeWE Then
                     ' The icon's position is read back from Label24/Label30, which are filled from
-                    ' strIcon at selection. Val gives 0 for non-numeric text.
+                    ' strIcon at selection. Val gives 0 for non-numeric text. After a rotate drag
+                    ' base_px/base_py hold the angle, so no offset is taken.
                     Icon_Henido_x = Icon_Henido_x + CInt(Val(Label24.Text)) - base_px
                     Icon_Henido_y = Icon_Henido_y + CInt(Val(Label30.Text)) - base_py
                 End If

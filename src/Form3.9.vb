@@ -76,7 +76,7 @@ Partial Public Class Form3
                             ko_Icon = New Bitmap(icon_img, CInt(strIcon(8, i)), CInt(strIcon(9, i)))
 
                             '白色を透過処理する特定パス、特定拡張子ファイル
-                            If CheckBox57.Checked = True AndAlso Path.GetExtension(pname) = ".png" Then
+                            If CheckBox57.Checked = True AndAlso Path.GetExtension(strIcon(0, i)) = ".png" Then
                                 ko_Icon.MakeTransparent(Color.White)
                             End If
 
@@ -575,7 +575,7 @@ icon_Ue:
                         ko_Icon = New Bitmap(icon_img, CInt(strIcon(8, i)), CInt(strIcon(9, i)))
 
                         '白色を透過処理する特定パス、特定拡張子ファイル
-                        If CheckBox57.Checked = True AndAlso Path.GetExtension(pname) = ".png" Then
+                        If CheckBox57.Checked = True AndAlso Path.GetExtension(strIcon(0, i)) = ".png" Then
                             ko_Icon.MakeTransparent(Color.White)
                         End If
 
