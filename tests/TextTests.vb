@@ -45,8 +45,8 @@ Public Class TextTests
     End Function
 
     ''' <summary>Runs body in the program, then closes the window answering Yes to 編集した画像を保存していません.</summary>
-    Private Shared Sub Run(body As Action(Of Form3))
-        RunApp(NewDataRoot(),
+    Private Shared Sub Run(body As Action(Of Form3), Optional root As String = Nothing)
+        RunApp(If(root, NewDataRoot()),
             Sub(f3)
                 Try
                     body(f3)
@@ -229,6 +229,29 @@ Public Class TextTests
                 Assert.True(f3.strMoji(20, Items(f3)(0)).StartsWith("True/"))
                 Assert.True(Ink(f3, New Rectangle(210, 200, 300, 140), Function(c) Math.Abs(CInt(c.R) - pick.R) + Math.Abs(CInt(c.G) - pick.G) + Math.Abs(CInt(c.B) - pick.B) < 60) > 50)
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J12_PatternFill_TextureFromZukeiSph()
+        ' a 2-colour striped texture (red over blue) in zukei/sph, listed in ListView3 on start
+        Dim root As String = NewDataRoot()
+        Using bmp As New Bitmap(40, 40), g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.Blue) : g.FillRectangle(Brushes.Red, 0, 0, 40, 20)
+            bmp.Save(IO.Path.Combine(root, "zukei", "sph", "stripe.png"), Imaging.ImageFormat.Png)
+        End Using
+        Run(Sub(f3)
+                TextMode(f3, "Tex")
+                f3.TabControl2.SelectedIndex = 0
+                f3.CheckBox38.Checked = True
+                f3.RadioButton52.PerformClick()
+                f3.ListView3.Items.Cast(Of ListViewItem)().First(Function(it) it.SubItems(1).Text = "stripe").Selected = True
+                f3.ComboBox3.Text = "80"
+                Place(f3, 300, 300)
+                Assert.True(f3.strMoji(16, Items(f3)(0)).EndsWith("/stripe"))
+                Dim area As New Rectangle(210, 200, 300, 140)
+                Assert.True(Ink(f3, area, Function(c) c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60) > 50)
+                Assert.True(Ink(f3, area, Function(c) c.B > 200 AndAlso c.R < 60 AndAlso c.G < 60) > 50)
+            End Sub, root)
     End Sub
 
     <Fact>
