@@ -107,6 +107,38 @@ Partial Public Class Form3
 
     End Sub
 
+    Private Sub ToolStripButton5_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton5.Click
+        Panel10.Visible = True      '印刷パネル
+    End Sub
+
+    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
+        'プレビュー
+        Dim pc As Printing.PrintController = PrintDocument1.PrintController   'プレビュー後も印刷できるよう元に戻す
+        PrintPreviewDialog1.Document = PrintDocument1
+        PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = pc
+    End Sub
+
+    Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
+        PageSetupDialog1.ShowDialog()     'ページセット
+    End Sub
+
+    Private Sub Button13_Click(sender As System.Object, e As System.EventArgs) Handles Button13.Click
+        '印刷
+        PrintDialog1.PrinterSettings = PrintDocument1.PrinterSettings   'Documentを渡すとMonoは次のプレビューを印刷してしまう
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()
+    End Sub
+
+    Private Sub Button15_Click(sender As System.Object, e As System.EventArgs) Handles Button15.Click
+        Panel10.Visible = False
+    End Sub
+
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        '余白の内側に、縦横比を保って画像を収める
+        Dim s As Single = Math.Min(e.MarginBounds.Width / PictureBox1.Image.Width, e.MarginBounds.Height / PictureBox1.Image.Height)
+        e.Graphics.DrawImage(PictureBox1.Image, e.MarginBounds.X, e.MarginBounds.Y, PictureBox1.Image.Width * s, PictureBox1.Image.Height * s)
+    End Sub
+
     Private Sub s_gazouOut()
         Dim result2 As Long
         Dim kakutyou As String

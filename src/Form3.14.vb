@@ -297,6 +297,7 @@ Once2:
                 If od = Windows.Forms.DialogResult.OK Then
                     parentDir = System.IO.Directory.GetParent(OpenFileDialog1.FileName)
                     d_Path = parentDir.FullName
+                    My.Settings.OpenFile = d_Path
                     Button90.Visible = True
                 Else
                     MessageBox.Show("写真のフォルダを選択してください")
