@@ -38,6 +38,12 @@ Public Module AppRun
     ''' the program. An exception on the UI thread fails the caller.
     ''' </summary>
     Public Sub RunApp(root As String, body As Action(Of Form3))
+        ' Each run is a fresh program: Module2's shared variables start as a new process has them.
+        Dim module2 As Type = GetType(Form3).Assembly.GetType("Banner_Gazou.Module2")
+        For Each f As Reflection.FieldInfo In module2.GetFields(Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public)
+            If Not f.IsLiteral Then f.SetValue(Nothing, If(f.FieldType.IsValueType, Activator.CreateInstance(f.FieldType), Nothing))
+        Next
+        module2.TypeInitializer.Invoke(Nothing, Nothing)
         Dim failure As Exception = Nothing
         Dim ran As Boolean = False
         Dim t As New Thread(
@@ -74,6 +80,11 @@ Public Module AppRun
                 Catch ex As Exception
                     If failure Is Nothing Then failure = ex
                 End Try
+                ' Answers still waiting belong to this run: Mono would fire their timers in the next one.
+                For Each tm As System.Windows.Forms.Timer In DialogTimers
+                    tm.Dispose()
+                Next
+                DialogTimers.Clear()
             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
@@ -86,6 +97,8 @@ End Module
 
 ''' <summary>Input the way a user gives it: mouse events on a control, answers to dialogs.</summary>
 Public Module UserInput
+
+    Friend ReadOnly DialogTimers As New List(Of System.Windows.Forms.Timer)
 
     ''' <summary>Raises MouseMove, MouseDown or MouseUp ("Move", "Down", "Up") on a control at (x, y).</summary>
     Public Sub Mouse(c As Control, kind As String, x As Integer, y As Integer, Optional button As MouseButtons = MouseButtons.Left)
@@ -109,6 +122,7 @@ Public Module UserInput
         Dim queue As New Queue(Of String)(answers)
         Dim done As New HashSet(Of Form)
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
+        DialogTimers.Add(timer)
         AddHandler timer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()

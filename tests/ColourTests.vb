@@ -22,7 +22,7 @@ Public Class ColourTests
         AddHandler t.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms
-                    If Not TypeOf f Is Form1 AndAlso Not TypeOf f Is Form3 Then
+                    If f.Modal AndAlso f.Visible AndAlso Not TypeOf f Is Form1 AndAlso Not TypeOf f Is Form3 Then
                         t.Stop() : seen = True : answer(f) : Exit Sub
                     End If
                 Next

@@ -14,46 +14,8 @@ Public Class TextTests
         Mouse(f3, "Move", x, y) : Mouse(f3, "Down", x, y) : Mouse(f3, "Up", x, y)
     End Sub
 
-    ''' <summary>
-    ''' Answers the next message box with its button named r, the way a user clicks it; the
-    ''' list gets the box's caption.
-    ''' </summary>
-    Private Shared Function Answer(r As DialogResult) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms
-                    If TypeOf f Is Form3 OrElse TypeOf f Is Form1 OrElse Not f.Visible Then Continue For
-                    For Each b As Button In Buttons(f)
-                        If b.Text.Replace("&", "") = r.ToString() Then
-                            t.Stop() : seen.Add(f.Text)
-                            b.PerformClick() : Return
-                        End If
-                    Next
-                Next
-            End Sub
-        t.Start()
-        Return seen
-    End Function
-
-    Private Shared Iterator Function Buttons(c As Control) As IEnumerable(Of Button)
-        For Each ch As Control In c.Controls
-            If TypeOf ch Is Button Then Yield CType(ch, Button)
-            For Each b In Buttons(ch) : Yield b : Next
-        Next
-    End Function
-
-    ''' <summary>Runs body in the program, then closes the window answering Yes to 編集した画像を保存していません.</summary>
     Private Shared Sub Run(body As Action(Of Form3), Optional root As String = Nothing)
-        RunApp(If(root, NewDataRoot()),
-            Sub(f3)
-                Try
-                    body(f3)
-                Finally
-                    Answer(DialogResult.Yes) : f3.Close()
-                End Try
-            End Sub)
+        RunApp(If(root, NewDataRoot()), body)
     End Sub
 
     ''' <summary>文字 (M) on the toolbar (its state outlives a window, so twice if needed), then the text typed.</summary>
@@ -317,7 +279,7 @@ Public Class TextTests
                 f3.Button11.PerformClick()
                 f3.Button19.PerformClick()
                 Assert.Equal({"300", "300"}, Items(f3).Select(Function(i) f3.strMoji(2, i)))
-                Dim asked = Answer(DialogResult.Yes)
+                Dim asked = AnswerDialogs("Yes")
                 f3.Button12.PerformClick()
                 Assert.Equal(1, asked.Count)
                 Assert.Equal(0, UBound(f3.strMoji, 2))
@@ -332,7 +294,7 @@ Public Class TextTests
                 Place(f3, 300, 300)
                 f3.CheckBox29.Checked = True
                 ClickAt(f3, 300, 300)
-                Dim said = Answer(DialogResult.OK)
+                Dim said = AnswerDialogs("OK")
                 f3.Button87.PerformClick()
                 Assert.Equal(1, said.Count)
                 Assert.Equal("Copy", Clipboard.GetText())
