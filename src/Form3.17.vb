@@ -386,11 +386,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub Button51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button51.Click
-        If CheckBox11.Checked = True Then
-            CheckBox11.Checked = False
-        Else
-            CheckBox11.Checked = True
-        End If
+        CheckBox11.Checked = Not CheckBox11.Checked     '縁文字 ON/OFF
     End Sub
 
     Private Sub 編集ONToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
