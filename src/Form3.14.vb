@@ -69,7 +69,7 @@ Partial Public Class Form3
         Label158.BackColor = Color.FromArgb(255, 255, 255, 255)
 
         strMoji(13, moji_Hen_No) = CStr(moji_Hen_kakudo)
-        NumericUpDown19.Value = moji_Hen_kakudo
+        NumericUpDown19.Value = -moji_Hen_kakudo
 
         Dim tmpArray() As String
 

@@ -394,9 +394,9 @@ Icon_sentaku_end:
                                         Label49.Text = strMoji(13, i) '文字の角度
 
                                         ' The angle must fit in a Short and in NumericUpDown19's
-                                        ' range.
+                                        ' range. The spinner shows it negated, as its ValueChanged stores it.
                                         moji_Hen_kakudo = CShort(strMoji(13, i))
-                                        NumericUpDown19.Value = CInt(strMoji(13, i))
+                                        NumericUpDown19.Value = -CInt(strMoji(13, i))
                                         Moji_hennshu_FL = True
                                     Else
                                         If CheckBox9.Checked = True Then

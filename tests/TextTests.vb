@@ -263,6 +263,27 @@ Public Class TextTests
     End Sub
 
     <Fact>
+    Public Sub TextEdit_AngleKeepsItsSignWhenSelectedAgain_AndOnUndo()
+        Run(Sub(f3)
+                TextMode(f3, "AB")
+                Place(f3, 300, 300)
+                Dim a As Integer = Items(f3)(0)
+                f3.CheckBox29.Checked = True
+                ClickAt(f3, 300, 300)
+                f3.TabControl5.SelectedTab = f3.TabPage17
+                f3.NumericUpDown19.Value = 30
+                Assert.Equal("-30", f3.strMoji(13, a))
+                f3.Button50.PerformClick()
+                ClickAt(f3, 300, 300)
+                Assert.Equal({30D, -30D}, {f3.NumericUpDown19.Value, CDec(f3.strMoji(13, a))})
+                f3.NumericUpDown19.UpButton()
+                Assert.Equal(-30 - f3.NumericUpDown19.Increment, CDec(f3.strMoji(13, a)))
+                f3.Button49.PerformClick()
+                Assert.Equal({30D, -30D}, {f3.NumericUpDown19.Value, CDec(f3.strMoji(13, a))})
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub J14_EraserSetEraserLastSetRestoreAndClearAll()
         Run(Sub(f3)
                 TextMode(f3, "AB")
