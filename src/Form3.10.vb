@@ -631,7 +631,11 @@ Partial Public Class Form3
 
 
     Private Sub Button69_Click(sender As System.Object, e As System.EventArgs) Handles Button69.Click
-        Dim iData As IDataObject = Clipboard.GetDataObject()
+        Dim iData As IDataObject = Nothing
+        Try
+            iData = Clipboard.GetDataObject()
+        Catch ex As ExecutionEngineException    'Mono: an owner that answers every format with a picture's bytes
+        End Try
 
         'クリップボードに文字列型のデータがあるかを調べる
         If Not iData Is Nothing AndAlso iData.GetDataPresent(DataFormats.Text) Then

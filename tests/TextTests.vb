@@ -312,6 +312,19 @@ Public Class TextTests
     Public Sub J15_ClipboardText_CopyClearPaste()
         Run(Sub(f3)
                 TextMode(f3, "Copy")
+                ' A picture on the clipboard, owned by another program: the paste leaves the text as it is.
+                Dim png As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+                Using b As New Bitmap(8, 8)
+                    b.Save(png, Imaging.ImageFormat.Png)
+                End Using
+                Process.Start("xclip", "-selection clipboard -t image/png -i " & png).WaitForExit()
+                For i As Integer = 1 To 50
+                    Dim targets As New ProcessStartInfo("xclip", "-o -selection clipboard -t TARGETS") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                    If Process.Start(targets).StandardOutput.ReadToEnd().Contains("image/png") Then Exit For
+                    Threading.Thread.Sleep(100)
+                Next
+                f3.Button69.PerformClick()
+                Assert.Equal("Copy", f3.RichTextBox1.Text)
                 Place(f3, 300, 300)
                 f3.CheckBox29.Checked = True
                 ClickAt(f3, 300, 300)
