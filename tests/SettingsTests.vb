@@ -19,7 +19,7 @@ Public Class SettingsTests
             psi.EnvironmentVariables("MONO_IOMAP") = "all"
             Using p As Process = Process.Start(psi)
                 Try
-                    Process.Start("xdotool", "search --sync --onlyvisible --name ^omoshiro_moji$ windowfocus --sync key alt+m F2 mousemove --window %1 659 19 click 1").WaitForExit()
+                    Process.Start("xdotool", "search --sync --onlyvisible --name ^omoshiro_moji$ windowfocus --sync key alt+m F2 mousemove --window %1 645 19 click 1").WaitForExit()
                     Assert.True(p.WaitForExit(60000), "the program did not end")
                 Finally
                     If Not p.HasExited Then p.Kill()

@@ -160,7 +160,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J11_EdgeAndShadow_InTheirColours()
+    Public Sub J11_EdgeAndShadow_InTheirColours_AndRingFrames()
         Run(Sub(f3)
                 TextMode(f3, "Edge")
                 f3.CheckBox11.Checked = True
@@ -172,6 +172,12 @@ Public Class TextTests
                 Assert.Equal({"0", "0", "255"}, cols.Skip(1).Take(3))
                 Assert.True(Ink(f3, New Rectangle(240, 230, 200, 110), Function(c) c.B > 200 AndAlso c.R < 60) > 100)
                 Assert.True(Ink(f3, New Rectangle(240, 230, 200, 110), Function(c) c.R > 200 AndAlso c.B < 60 AndAlso c.G < 60) > 100)
+                ' E)枠付き文字 lies inside the window (the form at its designed size); 丸枠 rings each character.
+                Dim frames As Rectangle = f3.RectangleToClient(f3.GroupBox12.RectangleToScreen(f3.GroupBox12.ClientRectangle))
+                Assert.True(f3.ClientRectangle.Contains(frames), frames.ToString())
+                f3.RadioButton47.PerformClick()
+                Place(f3, 300, 450)
+                Assert.True(Ink(f3, New Rectangle(250, 390, 200, 25)) > 50)
             End Sub)
     End Sub
 
