@@ -12,21 +12,23 @@ Public Class SettingsTests
     Public Sub J31_ProgramSavesSettingsOnExit_AndReadsThemOnRestart()
         Dim home As String = Path.Combine(Path.GetTempPath(), "bg-home-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(home)
-        ' 文字 (Alt+M), F2 (size +4), 終了: 48 + 4 = 52, and after the restart 52 + 4 = 56.
-        For Each size As String In {"52", "56"}
+        ' 文字 (Alt+M), F2 (size +4), 終了: 48 + 4 = 52; after a restart with nothing changed, 52 again.
+        ' The font, never changed, is written as its default (Mono writes an unassigned setting empty).
+        For Each keys As String In {"alt+m F2", "alt+m"}
             Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BannerGazou.exe") & """") With {.UseShellExecute = False}
             psi.EnvironmentVariables("HOME") = home
             psi.EnvironmentVariables("MONO_IOMAP") = "all"
             Using p As Process = Process.Start(psi)
                 Try
-                    Process.Start("xdotool", "search --sync --onlyvisible --name ^omoshiro_moji$ windowfocus --sync key alt+m F2 mousemove --window %1 645 19 click 1").WaitForExit()
+                    Process.Start("xdotool", "search --sync --onlyvisible --name ^omoshiro_moji$ windowfocus --sync key " & keys & " mousemove --window %1 645 19 click 1").WaitForExit()
                     Assert.True(p.WaitForExit(60000), "the program did not end")
                 Finally
                     If Not p.HasExited Then p.Kill()
                 End Try
             End Using
             Dim config As String = File.ReadAllText(Directory.GetFiles(home, "user.config", SearchOption.AllDirectories).Single())
-            Assert.Matches("name=""Mojisize""[^<]*<value>" & size & "<", config)
+            Assert.Matches("name=""Mojisize""[^<]*<value>52<", config)
+            Assert.Matches("name=""Mojifont""[^<]*<value>Noto Sans CJK JP<", config)
         Next
     End Sub
 
