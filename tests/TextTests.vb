@@ -32,6 +32,15 @@ Public Class TextTests
         ClickAt(f3, x, y)
     End Sub
 
+    ''' <summary>"AB" placed at (300, 300), then 文字編集 and a click on it: returns A's column in strMoji.</summary>
+    Private Shared Function EditAB(f3 As Form3) As Integer
+        TextMode(f3, "AB")
+        Place(f3, 300, 300)
+        f3.CheckBox29.Checked = True
+        ClickAt(f3, 300, 300)
+        Return Items(f3)(0)
+    End Function
+
     ''' <summary>Pixels in r of the canvas image that pass test (default: not white).</summary>
     Private Shared Function Ink(f3 As Form3, r As Rectangle, Optional test As Func(Of Color, Boolean) = Nothing) As Integer
         Dim bmp As Bitmap = CType(f3.PictureBox1.Image, Bitmap)
@@ -225,12 +234,8 @@ Public Class TextTests
     <Fact>
     Public Sub J13_TextEdit_SelectDragUndoResizeDelete()
         Run(Sub(f3)
-                TextMode(f3, "AB")
-                Place(f3, 300, 300)
-                Dim a As Integer = Items(f3)(0), b As Integer = Items(f3)(1)
+                Dim a As Integer = EditAB(f3), b As Integer = Items(f3)(1)
                 Dim bx As Integer = CInt(f3.strMoji(1, b))
-                f3.CheckBox29.Checked = True
-                ClickAt(f3, 300, 300)
                 Assert.True(f3.Panel6.Visible)
                 Assert.Equal("A", f3.TextBox1.Text)
                 ' drag A by (40, 20): its set moves with it (CheckBox31 on)
@@ -250,11 +255,7 @@ Public Class TextTests
     <Fact>
     Public Sub TextEdit_ArrowsMoveOneStepLikeTheReadOut()
         Run(Sub(f3)
-                TextMode(f3, "AB")
-                Place(f3, 300, 300)
-                Dim a As Integer = Items(f3)(0)
-                f3.CheckBox29.Checked = True
-                ClickAt(f3, 300, 300)
+                Dim a As Integer = EditAB(f3)
                 f3.CheckBox31.Checked = False
                 f3.NumericUpDown18.Value = 5
                 f3.Button45.PerformClick()
@@ -271,11 +272,7 @@ Public Class TextTests
     <Fact>
     Public Sub TextEdit_AngleKeepsItsSignWhenSelectedAgain_AndOnUndo()
         Run(Sub(f3)
-                TextMode(f3, "AB")
-                Place(f3, 300, 300)
-                Dim a As Integer = Items(f3)(0)
-                f3.CheckBox29.Checked = True
-                ClickAt(f3, 300, 300)
+                Dim a As Integer = EditAB(f3)
                 f3.TabControl5.SelectedTab = f3.TabPage17
                 f3.NumericUpDown19.Value = 30
                 Assert.Equal("-30", f3.strMoji(13, a))
