@@ -77,6 +77,7 @@ Partial Public Class Form3
         'Draw image.
         g.DrawImage(newImage, New Point(0, 0))
 
+        g.Dispose() : mtx.Dispose() : newImage.Dispose()
         'Retrun bitmap.
         Return rotated
 
@@ -271,6 +272,8 @@ Partial Public Class Form3
             Panel11.Visible = False
             gazo_Off = False
         Catch ex As Exception
+            If bm IsNot Nothing Then bm.Dispose()
+            gazo_Off = False
             System.Windows.Forms.MessageBox.Show(ex.Message)
 
         End Try

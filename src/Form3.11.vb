@@ -357,8 +357,8 @@ Partial Public Class Form3
         PictureBox1.Invalidate()
     End Sub
     Private Sub TrackBar2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2.Scroll
-        ' Here the label shows 180 - Value, so Value 270 shows -90.
-        Label3.Text = 180 - TrackBar2.Value
+        ' As with the buttons, the label shows Value - 180, so Value 270 shows 90.
+        Label3.Text = TrackBar2.Value - 180
         PictureBox1.Invalidate()
     End Sub
     Private Sub 白紙化ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 白紙化ToolStripMenuItem.Click
@@ -405,7 +405,7 @@ Partial Public Class Form3
             End If
             ' Checking CheckBox5 runs its handler, which also calls s_bunset.
             CheckBox5.Checked = True
-            sentence_In = RichTextBox1.Text.Chars(0)
+            sentence_In = Mid(RichTextBox1.Text, 1, 1)
             Label10.Text = 0
             s_bunset()
             ' kumimoji_No goes up on every switch into per-character mode.
@@ -537,7 +537,7 @@ Partial Public Class Form3
         RichTextBox1.Text = Replace(RichTextBox1.Text, " ", "　")
         RichTextBox1.Text = RichTextBox1.Text.TrimEnd
         If CheckBox12.Checked Then
-            sentence_In = RichTextBox1.Text.Chars(0)
+            sentence_In = Mid(RichTextBox1.Text, 1, 1)
             Label10.Text = 0
         Else
             sentence_In = RichTextBox1.Text

@@ -178,26 +178,26 @@ Partial Public Class Form3
                 ' With CheckBox62 checked, the prepared temporary file is moved to the chosen name
                 ' as it stands, and nothing is rendered here.
                 If CheckBox62.Checked = True Then
-                    File.Move(Form1.myPath & "\data\henshu_tmp\" & "En" & enSuu & ".png", SaveFileDialog1.FileName)
+                    My.Computer.FileSystem.MoveFile(Form1.myPath & "\data\henshu_tmp\" & "En" & enSuu & ".png", SaveFileDialog1.FileName, True)
                 Else
 
                     Dim ww As Integer = PictureBox1.Width
                     Dim hh As Integer = PictureBox1.Height
                     ' The bitmap takes the full size of PictureBox1, so the saved image is
                     ' whatever the box currently shows, at its size.
-                    Dim bmp1 As New Bitmap(ww, hh)
-                    PictureBox1.DrawToBitmap(bmp1, New Rectangle(0, 0, ww, hh))
-                    gz = IO.Path.GetExtension(SaveFileDialog1.FileName)
-                    If gz = ".png" Then
-                        ' The image is written to a fixed working file and then moved. That
-                        ' working file name is reused on every save.
-                        bmp1.Save((Form1.myPath & "\color\bmp1.png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
-                        File.Move(Form1.myPath & "\color\bmp1.png", SaveFileDialog1.FileName)
-                    ElseIf gz = ".gif" Then
-                        bmp1.Save((Form1.myPath & "\color\bmp1.gif").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Gif)
-                        File.Move(Form1.myPath & "\color\bmp1.gif", SaveFileDialog1.FileName)
-                    End If
-                    bmp1.Dispose()
+                    Using bmp1 As New Bitmap(ww, hh)
+                        PictureBox1.DrawToBitmap(bmp1, New Rectangle(0, 0, ww, hh))
+                        gz = IO.Path.GetExtension(SaveFileDialog1.FileName)
+                        If gz = ".png" Then
+                            ' The image is written to a fixed working file and then moved. That
+                            ' working file name is reused on every save.
+                            bmp1.Save((Form1.myPath & "\color\bmp1.png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
+                            My.Computer.FileSystem.MoveFile(Form1.myPath & "\color\bmp1.png", SaveFileDialog1.FileName, True)
+                        ElseIf gz = ".gif" Then
+                            bmp1.Save((Form1.myPath & "\color\bmp1.gif").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Gif)
+                            My.Computer.FileSystem.MoveFile(Form1.myPath & "\color\bmp1.gif", SaveFileDialog1.FileName, True)
+                        End If
+                    End Using
 
                 End If
                 s_sumnaliMake("False") '画像追加後サムネール表示を更新
@@ -665,9 +665,9 @@ Partial Public Class Form3
     Private Sub Button45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button45.Click
         If p_Drag = True Then Exit Sub '編集中は無効
         Label47.Text = CInt(Label47.Text) - NumericUpDown18.Value
-        ' The label is lowered before this test, so a step past zero leaves it negative and no
-        ' piece moves. With a label of 3 and a step of 5, it reads -2.
-        If Val(Label47.Text) < 0 Then Exit Sub
+        ' The label is lowered before this test; a step past zero puts it back and no piece
+        ' moves. With a label of 3 and a step of 5, it stays 3.
+        If Val(Label47.Text) < 0 Then Label47.Text = CInt(Label47.Text) + NumericUpDown18.Value : Exit Sub
         ' With CheckBox31 checked, every piece of the set not flagged as deleted moves by the
         ' step, and moji_Henido_y moves by the same amount so it stays in line with the set.
         If CheckBox31.Checked = True Then
@@ -709,7 +709,7 @@ Partial Public Class Form3
         If p_Drag = True Then Exit Sub '編集中は無効
         Label46.Text = CInt(Label46.Text) - NumericUpDown18.Value
         ' The x label gets the same zero floor as the upward move: lowered first, then tested.
-        If Val(Label46.Text) < 0 Then Exit Sub
+        If Val(Label46.Text) < 0 Then Label46.Text = CInt(Label46.Text) + NumericUpDown18.Value : Exit Sub
         If CheckBox31.Checked = True Then
             For i As Integer = 0 To UBound(strMoji, 2)
                 If CDbl(strMoji(7, i)) = moji_Hen_setNO And strMoji(5, i) = "0" Then '削除フラグが立っていない

@@ -303,6 +303,7 @@ Once2:
                     Button90.Visible = True
                 Else
                     MessageBox.Show("写真のフォルダを選択してください")
+                    CheckBox34.Checked = False
                     Exit Sub
                 End If
             End If

@@ -512,6 +512,7 @@ Partial Public Class Form3
 
         With PictureBox3
 
+            If .Image IsNot Nothing Then .Image.Dispose()
             .Image = New Bitmap(.Size.Width, .Size.Height)
             .SizeMode = PictureBoxSizeMode.Normal
             g = Graphics.FromImage(.Image)      '描画先とするImageオブジェクトを作成する
@@ -595,6 +596,8 @@ Partial Public Class Form3
         Dim sel As Integer
         Dim i As Short
 
+        ' A cleared selection keeps the highlight on the pattern still in use.
+        If ListView1.SelectedItems.Count = 0 Then Exit Sub
         'すべての色を変更
         For i = 0 To ListView1.Items.Count - 1
             ListView1.Items(i).BackColor = Color.White
@@ -611,9 +614,7 @@ Partial Public Class Form3
             Exit For
         Next
 
-        ' siとじ starts at 0, so when nothing is selected item 0 is highlighted.
-        ' SelectedIndexChanged also fires when a selection is cleared. On an empty list Items(0)
-        ' throws.
+        ' A selection was made (a cleared one returned above), so siとじ is its row.
         ListView1.Items(siとじ).BackColor = Color.Blue
         ListView1.Items(siとじ).ForeColor = Color.White
 
@@ -698,7 +699,9 @@ Partial Public Class Form3
 
             Else
                 'もとに戻す
+                RemoveHandler CheckBox41.CheckedChanged, AddressOf CheckBox41_CheckedChanged
                 CheckBox41.Checked = True   '原図 表示開始
+                AddHandler CheckBox41.CheckedChanged, AddressOf CheckBox41_CheckedChanged
                 CheckBox41.BackColor = Color.HotPink
                 CheckBox41.Text = "開始ON"        '名称　開始
 

@@ -352,6 +352,7 @@ Partial Public Class Form3
                 MessageBox.Show("処理しました")
             End If
         Catch
+            im1.Dispose()
             MessageBox.Show("画像内をクリックしてください")
             Exit Try
         End Try

@@ -65,6 +65,7 @@ Partial Public Class Form3
             Dim g As Graphics
 
             With PictureBox4
+                If .Image IsNot Nothing Then .Image.Dispose()
                 .Image = New Bitmap(.Size.Width, .Size.Height)
                 .SizeMode = PictureBoxSizeMode.Normal
 
@@ -139,9 +140,9 @@ Partial Public Class Form3
             ' left or top still maps to column or row 0.
             X = (p4_Ichix - 5) \ 50 + ((p4_Ichiy - 5) \ 50) * 3
 
-            ' Empty cells after the last thumbnail give an index past the array, which clears the
-            ' selection.
-            If X > UBound(hikeiSam, 2) OrElse X < 0 Then
+            ' Empty cells after the last thumbnail, or past the 200 drawn, give an index with no
+            ' thumbnail, which clears the selection.
+            If X > UBound(hikeiSam, 2) OrElse X < 0 OrElse X >= 200 Then
                 resouse_sentaku = ""
                 icon_onFL = False
                 Exit Sub
@@ -273,13 +274,13 @@ Partial Public Class Form3
 
     '図形線幅
     Private Sub Button43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button43.Click
-        NumericUpDown5.Value = NumericUpDown5.Value - 5
+        NumericUpDown5.DownButton()
         Label33.Text = CStr(NumericUpDown5.Value)
 
     End Sub
 
     Private Sub Button44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button44.Click
-        NumericUpDown5.Value = NumericUpDown5.Value + 5
+        NumericUpDown5.UpButton()
         Label33.Text = CStr(NumericUpDown5.Value)
 
     End Sub

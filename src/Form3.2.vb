@@ -73,7 +73,7 @@ Partial Public Class Form3
 
         Dim h As Short
         Dim j As Integer
-        Dim bufa1, bufa2, bufa3, bufa4, bufa5 As String 'Dimソート用
+        Dim bufa1, bufa2, bufa3, bufa4, bufa5, bufa6 As String 'Dimソート用
         Dim Ishi As String = sentence_In
         Dim Mojimei_temp As String
 
@@ -116,6 +116,7 @@ Partial Public Class Form3
 
                 bufa3 = Ishi.Chars(j)
 
+                HAI_fontQ.Dispose()
                 If CheckBox58.Checked = True AndAlso IsKanji(bufa3) = True Then
                     ' Size is base plus percent of base. For 20 pt at 50%, 20 + 10 = 30 pt. Row 5
                     ' flags the enlarged character; ReDim cleared it to the default for the
@@ -156,6 +157,7 @@ L1111:
         HAI_fontQ.Dispose()
         'Graphicsを解放する
         grQA.Dispose()
+        ja.Dispose()
         ' With "gaku", row 4 still holds the ascending original indices, so the passes below
         ' reverse the order. Any other value besides "ran" returns here, keeping input order.
         If Narabi = "gaku" Then
@@ -202,18 +204,21 @@ L1111:
                     bufa3 = mojisize_get(2, p2)
                     bufa4 = mojisize_get(3, p2)
                     bufa5 = mojisize_get(4, p2)
+                    bufa6 = mojisize_get(5, p2)
 
                     mojisize_get(0, p2) = mojisize_get(0, lastPos)
                     mojisize_get(1, p2) = mojisize_get(1, lastPos)
                     mojisize_get(2, p2) = mojisize_get(2, lastPos)
                     mojisize_get(3, p2) = mojisize_get(3, lastPos)
                     mojisize_get(4, p2) = mojisize_get(4, lastPos)
+                    mojisize_get(5, p2) = mojisize_get(5, lastPos)
 
                     mojisize_get(0, lastPos) = bufa1
                     mojisize_get(1, lastPos) = bufa2
                     mojisize_get(2, lastPos) = bufa3
                     mojisize_get(3, lastPos) = bufa4
                     mojisize_get(4, lastPos) = bufa5
+                    mojisize_get(5, lastPos) = bufa6
 
                 End If
             Next
@@ -358,6 +363,7 @@ L1111:
             PictureBox2.Width = KAKUDAI * bufa + 10
             PictureBox2.Height = KAKUDAI + 15
             With PictureBox2
+                If .Image IsNot Nothing Then .Image.Dispose()
                 .Image = New Bitmap(.Size.Width, .Size.Height)
                 .SizeMode = PictureBoxSizeMode.Normal
 

@@ -140,7 +140,7 @@ Partial Public Class Form3
         ' When any of these three buttons is on, row 11 gets a fixed text, and mojihaba and
         ' mojitakasa are not recorded.
         If RadioButton15.Checked = True OrElse RadioButton14.Checked = True OrElse RadioButton46.Checked = True Then         '20.6.11 グラデーション着色対応
-            strMoji(11, UBound(strMoji, 2)) = "False/False/0/0/False""/False""/False""/False"
+            strMoji(11, UBound(strMoji, 2)) = "False/False/0/0/False/False/False/False"
         Else
             strMoji(11, UBound(strMoji, 2)) = RadioButton47.Checked & "/" & RadioButton48.Checked & "/" & mojihaba & "/" & mojitakasa & "/" & CheckBox7.Checked & "/" & CheckBox25.Checked & "/" & CheckBox36.Checked & "/" & CheckBox58.Checked
         End If

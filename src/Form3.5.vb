@@ -935,6 +935,7 @@ Icon_sentaku_end:
                                             If CheckBox23.Checked = True Then '全円裏表
                                                 If j = CInt(Star_count / 2) Then '真ん中で裏表
                                                     s_Moji_Set(kumimoji_No, 0, 0, "E")
+                                                    Continue For
                                                 Else
                                                     If j < CInt(Star_count / 2) Then
                                                         s_Moji_Set(kumimoji_No, 0, 0, "0")
@@ -965,6 +966,7 @@ Icon_sentaku_end:
                                             If CheckBox23.Checked = True Then '全円裏表
                                                 If j = CInt(Star_count / 2) Then '真ん中で裏表
                                                     s_Moji_Set(kumimoji_No, 0, 0, "E")
+                                                    Continue For
                                                 Else
                                                     If j < CInt(Star_count / 2) Then
                                                         s_Moji_Set(kumimoji_No, 0, 0, "0")
@@ -1043,7 +1045,7 @@ Icon_sentaku_end:
                                         If RichTextBox1.Text.Length < CInt(Label10.Text) + 1 Then
                                             RichTextBox1.Select(0, RichTextBox1.Text.Length) '全選択
                                             RichTextBox1.SelectionBackColor = Color.White
-                                            sentence_In = RichTextBox1.Text(0)
+                                            sentence_In = Mid(RichTextBox1.Text, 1, 1)
                                             Label10.Text = CStr(0)
                                             Beep()
                                             kumimoji_No = kumimoji_No + 1

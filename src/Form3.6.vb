@@ -72,9 +72,9 @@ Partial Public Class Form3
         Next i
         RichTextBox1.Select(0, RichTextBox1.Text.Length)
         RichTextBox1.SelectionBackColor = Color.White
-        ' Text(0) throws when the box is empty.
+        ' An empty box gives an empty sentence_In.
         If CheckBox12.Checked Then
-            sentence_In = RichTextBox1.Text(0)
+            sentence_In = Mid(RichTextBox1.Text, 1, 1)
         Else
             sentence_In = RichTextBox1.Text
         End If
@@ -94,7 +94,7 @@ Partial Public Class Form3
             Else
                 Label10.Text = CInt(Label10.Text) - 1
             End If
-            sentence_In = RichTextBox1.Text(Label10.Text)
+            sentence_In = Mid(RichTextBox1.Text, CInt(Label10.Text) + 1, 1)
             RichTextBox1.Select(0, RichTextBox1.Text.Length)
             RichTextBox1.SelectionBackColor = Color.White
             RichTextBox1.Select(0, Label10.Text)
@@ -113,7 +113,7 @@ Partial Public Class Form3
                         Else
                             Label10.Text = CInt(Label10.Text) - 1
                         End If
-                        sentence_In = RichTextBox1.Text(Label10.Text)
+                        sentence_In = Mid(RichTextBox1.Text, CInt(Label10.Text) + 1, 1)
                         RichTextBox1.Select(0, RichTextBox1.Text.Length)
                         RichTextBox1.SelectionBackColor = Color.White
                         RichTextBox1.Select(0, Label10.Text)

@@ -463,6 +463,7 @@ Partial Public Class Form3
                     kage_color = New SolidBrush(Color.FromArgb(120, 255, 255, 255))
 
                     If CheckBox40.Checked = True Then
+                        kage_color.Dispose()
                         kage_color = New SolidBrush(Color.FromArgb(120, 0, 0, 0))
                     End If
                     Dim kage_moji2 As Int16 = 0
@@ -484,6 +485,7 @@ Partial Public Class Form3
                     Dim kage_ura As Pen
                     kage_ura = New Pen(Color.FromArgb(CInt(kage_tomei), color_R1, color_G1, color_B1), kage_size * 2)
                     If kage_moji2 < 53 Then
+                        kage_ura.Dispose()
                         kage_ura = New Pen(kage_moji, kage_size * 2)
                     End If
 
@@ -604,6 +606,7 @@ Partial Public Class Form3
 
                                 ' The brushes are rebuilt from color_R/G/B after color_Change, so
                                 ' each character is drawn in the colour picked for it.
+                                moji_Color.Dispose() : moji_Color3.Dispose()
                                 moji_Color = New SolidBrush(Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B))
                                 moji_Color3 = New Pen(Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), 4)
 
@@ -1022,6 +1025,7 @@ Partial Public Class Form3
                                         End If
 
                                     End If
+                                    font2.Dispose()
                                     font2 = New System.Drawing.Font(ComboBox2.Text, moji_size_get, fontS)
                                     If m1 = 0 Then
                                         If CheckBox22.Checked = True Then
@@ -1086,12 +1090,12 @@ Partial Public Class Form3
 
                                     Dim W_setKaisu As Single
 
-                                    W_setKaisu = (Val(ComboBox9.Text) - 1) / (UBound(mojisize_get, 2))
+                                    W_setKaisu = (Val(ComboBox9.Text) - 1) / Math.Max(1, UBound(mojisize_get, 2))
 
                                     ' _M grows linearly from 1 at the first character to ComboBox9
                                     ' at the last, since W*(m1+1)+1-W equals W*m1+1. With
                                     ' ComboBox9 = 3 and five characters (UBound 4), W is 0.5 and
-                                    ' _M runs 1, 1.5, 2, 2.5, 3. _M is a shared field and is put
+                                    ' _M runs 1, 1.5, 2, 2.5, 3; a single character stays at 1. _M is a shared field and is put
                                     ' back to 1 after the loop only when CheckBox17 is checked.
                                     _M = W_setKaisu * (m1 + 1) + 1
                                     _M = _M - W_setKaisu
@@ -1266,6 +1270,7 @@ c_pp:
                             fuch_color = New Pen(Color.FromArgb(fuchi_tomei, color_R2, color_G2, color_B2), fuchi_size)
                             moji_Color6 = New Pen(Color.FromArgb(CInt(fuchi_tomei), color_R, color_G, color_B), fuchi_size * 2)
 
+                            DA_ura.Dispose()
                             DA_ura = New Pen(Color.FromArgb(CInt(kage_tomei), color_R2, color_G2, color_B2), Math.Ceiling(kage_size * 2.4))
 
                             ' All path and string coordinates below are relative to the character
@@ -1351,6 +1356,7 @@ c_pp:
                                     color_C2 = (color_B1 - Porder) + (fuchi_Val * i)
                                     If color_C2 < 0 Then color_C2 = 0
                                     If color_C2 > 255 Then color_C2 = 255
+                                    fuchi_Val_win.Dispose()
                                     fuchi_Val_win = New SolidBrush(Color.FromArgb(255, color_A2, color_B2, color_C2))
 
 
@@ -1363,6 +1369,7 @@ c_pp:
                                     ' the text is filled 4 px up and left of its layered edge,
                                     ' which is what makes the stepped edge show.
                                     gra_moji.Transform(m3)
+                                    m3.Dispose()
                                     e.Graphics.FillPath(fuchi_Val_win, gra_moji)
                                 Next
                                 fuchi_Val_win.Dispose()
@@ -1412,6 +1419,7 @@ c_pp:
                                         If color_C2 < 0 Then color_C2 = 0
                                         If color_C2 > 255 Then color_C2 = 255
 
+                                        fuchi3.Dispose()
                                         fuchi3 = New Pen(Color.FromArgb(255, color_A2, color_B2, color_C2), (fuchi_size3 + i))
 
                                         e.Graphics.DrawPath(fuchi3, gra_moji)
@@ -1664,6 +1672,7 @@ c_am:
 
                                     PictureBox1.Height = rect.Height
                                     '新しいImageをPictureBox1に表示
+                                    newG.Dispose()
                                     With PictureBox1
                                         ' A fresh bitmap replaces the displayed image. The old
                                         ' one, held in img, is disposed only after its pixels were
@@ -1685,12 +1694,14 @@ c_am:
                                         image3 = System.Drawing.Image.FromFile((Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
                                         image4 = CropToCircle(image3)
                                         image4.Save((Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
+                                        newImg.Dispose()
                                         newImg = New Bitmap((Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
+                                        image3.Dispose() : image4.Dispose()
 
                                     End If
-                                    ' A copy of newImg is drawn, so newImg can be disposed on the
+                                    ' newImg is drawn at its own pixel size, so it can be disposed on the
                                     ' next line.
-                                    newG.DrawImage(New Bitmap(newImg), 0, 0)
+                                    newG.DrawImage(newImg, 0, 0, newImg.Width, newImg.Height)
                                     newImg.Dispose()
                                     newG.Dispose()
                                     '古い画像を破棄
@@ -1733,6 +1744,7 @@ c_am:
 
                                     PictureBox1.Width = rect.Width
                                     PictureBox1.Height = rect.Height
+                                    newG.Dispose()
                                     With PictureBox1
                                         .Image = New Bitmap(.Size.Width, .Size.Height)
                                         .SizeMode = PictureBoxSizeMode.Normal
@@ -1746,10 +1758,12 @@ c_am:
                                         image3 = System.Drawing.Image.FromFile((Form1.myPath & "\data\henshu_tmp\" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
                                         image4 = CropToCircle(image3)
                                         image4.Save((Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
+                                        newImg.Dispose()
                                         newImg = New Bitmap((Form1.myPath & "\data\henshu_tmp\En" & enSuu & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
+                                        image3.Dispose() : image4.Dispose()
                                     End If
 
-                                    newG.DrawImage(New Bitmap(newImg), 0, 0)
+                                    newG.DrawImage(newImg, 0, 0, newImg.Width, newImg.Height)
                                     newImg.Dispose()
                                     newG.Dispose()
                                     '古い画像を破棄
@@ -1766,10 +1780,10 @@ c_am:
 
                         End If
 
-                        p6.Dispose()
                         ' henshu_FL marks that the picture was changed in crop mode.
                         henshu_FL = True
                     End If
+                    p6.Dispose()
 
 
                 End If

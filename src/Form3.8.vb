@@ -40,18 +40,18 @@ Partial Public Class Form3
             ' whole square.
             g.SetClip(path)
             g.DrawImage(originalImage, New Rectangle(0, 0, st_w, st_w), New Rectangle(0, 0, originalImage.Width, originalImage.Height), GraphicsUnit.Pixel)
+            path.Dispose()
         End Using
 
         Return croppedImage
     End Function
 
     ''' <summary>
-    ''' Answering No cancels the close and skips everything below, including the colour save and the
-    ''' disposal of PictureBox1.
+    ''' Answering No cancels the close and skips everything below, including the open flag, the
+    ''' colour save and the disposal of PictureBox1.
     ''' </summary>
     Private Sub Form3_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        Form1.f3_OPen = False
         If f3_datasaveFL Then
             Dim result As Long = MessageBox.Show("編集した画像を保存していませんが、よろしいでしょうか？", "注意", MessageBoxButtons.YesNo)
             If result = DialogResult.No Then
@@ -59,6 +59,7 @@ Partial Public Class Form3
                 Exit Sub
             End If
         End If
+        Form1.f3_OPen = False
 
         ' Colour presets are written back only when they were changed in this session.
         If color_ChangeFL Then color_write()
@@ -414,6 +415,7 @@ Partial Public Class Form3
 
         e.Graphics.FillRectangle(backBrush, e.Bounds)
         e.Graphics.DrawString(_text, e.Font, textBrush, e.Bounds, sf)
+        sf.Dispose()
 
     End Sub
 
@@ -437,6 +439,7 @@ Partial Public Class Form3
 
         e.Graphics.FillRectangle(backBrush, e.Bounds)
         e.Graphics.DrawString(_text, e.Font, textBrush, e.Bounds, sf)
+        sf.Dispose()
 
     End Sub
 
@@ -463,6 +466,7 @@ Partial Public Class Form3
 
         e.Graphics.FillRectangle(backBrush, e.Bounds)
         e.Graphics.DrawString(_text, e.Font, textBrush, e.Bounds, sf)
+        sf.Dispose()
 
     End Sub
 
@@ -489,6 +493,7 @@ Partial Public Class Form3
 
         e.Graphics.FillRectangle(backBrush, e.Bounds)
         e.Graphics.DrawString(_text, e.Font, textBrush, e.Bounds, sf)
+        sf.Dispose()
 
     End Sub
 

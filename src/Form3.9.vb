@@ -24,6 +24,7 @@ Partial Public Class Form3
             Dim g As Graphics
 
             With PictureBox1
+                If .Image IsNot Nothing Then .Image.Dispose()
                 .Image = New Bitmap(.Size.Width, .Size.Height)
                 .SizeMode = PictureBoxSizeMode.Normal
 
@@ -67,7 +68,7 @@ Partial Public Class Form3
 
                         '画像の大きさが変更されていた場合の処理に関するステートメント
                         If fe = False Then
-                            MessageBox.Show(Dir(strIcon(0, i)) + "のファイルが見つかりませんでした。スキップします")
+                            MessageBox.Show(Path.GetFileName(strIcon(0, i).Replace("\"c, IO.Path.DirectorySeparatorChar)) + "のファイルが見つかりませんでした。スキップします")
                         Else
 
                             Dim icon_img As Bitmap = New Bitmap(strIcon(0, i).Replace("\"c, IO.Path.DirectorySeparatorChar))
@@ -192,6 +193,7 @@ Partial Public Class Form3
                     OnagaSide = CBool(Shadow(2))
                     Heafie_Outline = New Pen(Color.FromArgb(CInt(font_Koutai(0)), CInt(font_Koutai(1)), CInt(font_Koutai(2)), CInt(font_Koutai(3))), CInt(Shadow(0)) * 2)
                     If style_Settei < 53 Then
+                        Heafie_Outline.Dispose()
                         Heafie_Outline = New Pen(MyHaatie, CInt(Shadow(0)) * 2)
                     End If
                     ' The outer pen is ceiling(shadow width x 2.4) wide. Width 5 gives 12.
@@ -313,6 +315,7 @@ skip_Shadow:
                         Text_Brush_Shadow = New SolidBrush(Color.FromArgb(CInt(120), 0, 0, 0))
 
                         If CBool(sideA(5)) = True Then
+                            Text_Brush_Shadow.Dispose()
                             Text_Brush_Shadow = New SolidBrush(Color.FromArgb(CInt(120), 255, 255, 255))
                         End If
 
@@ -388,6 +391,7 @@ skip_Shadow:
                                 If and_color3 < 0 Then and_color3 = 0
                                 If and_color3 > 255 Then and_color3 = 255
 
+                                textBrush5.Dispose()
                                 textBrush5 = New SolidBrush(Color.FromArgb(255, and_color1, and_color2, and_color3))
 
                                 Dim myMatrix3 As New Drawing2D.Matrix
@@ -397,6 +401,7 @@ skip_Shadow:
                                 ' later fills and outlines land on the final, most shifted
                                 ' position.
                                 myGpath.Transform(myMatrix3)
+                                myMatrix3.Dispose()
                                 g.FillPath(textBrush5, myGpath)
                             Next j
                             textBrush5.Dispose()
@@ -433,6 +438,7 @@ skip_Shadow:
                                 If and_color3 < 0 Then and_color3 = 0
                                 If and_color3 > 255 Then and_color3 = 255
 
+                                textBrush5.Dispose()
                                 textBrush5 = New Pen(Color.FromArgb(255, and_color1, and_color2, and_color3), bai_asu + CShort(j))
                                 g.DrawPath(textBrush5, myGpath)
                             Next j
@@ -450,8 +456,10 @@ skip_Shadow:
                                 kagamiRect = New Rectangle(-CInt(strMoji(4, i)), -CInt(strMoji(4, i)), CInt(Val(strMoji(4, i)) * Ohsaifise), CInt(Val(strMoji(4, i)) * rprop_ahu))
                                 Dim lgBrush3 As New LinearGradientBrush(kagamiRect, Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), LinearGradientMode.Vertical)
                                 If st_Joutai(1) = "縦" Then
+                                    lgBrush3.Dispose()
                                     lgBrush3 = New LinearGradientBrush(kagamiRect, Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), LinearGradientMode.Horizontal)
                                 ElseIf st_Joutai(1) = "斜" Then
+                                    lgBrush3.Dispose()
                                     lgBrush3 = New LinearGradientBrush(kagamiRect, Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), LinearGradientMode.ForwardDiagonal)
                                 End If
 
@@ -536,8 +544,6 @@ skip_Shadow:
                         ' Objects created from the frame step onward are freed here. Those made
                         ' for every item are freed after skip_Moji, which the frame-only jump also
                         ' reaches.
-                        myFontFamily.Dispose()
-                        myGpath.Dispose()
                         BMRDstr_outlinex.Dispose()
                         Text_Color_Outline.Dispose()
                         Text_Color_Outline2.Dispose()
@@ -546,6 +552,8 @@ skip_Shadow:
                     End If
 
 skip_Moji:
+                    myFontFamily.Dispose()
+                    myGpath.Dispose()
                     myFont.Dispose()
                     Text_Brush.Dispose()
                     Text_Brush_white.Dispose()
@@ -567,7 +575,7 @@ icon_Ue:
 
                     '画像の大きさが変更されていた場合の処理に関するステートメント
                     If fe = False Then
-                        MessageBox.Show(Dir(strIcon(0, i)) + "のファイルが見つかりませんでした。スキップします")
+                        MessageBox.Show(Path.GetFileName(strIcon(0, i).Replace("\"c, IO.Path.DirectorySeparatorChar)) + "のファイルが見つかりませんでした。スキップします")
                     Else
 
                         Dim icon_img As Bitmap = New Bitmap(strIcon(0, i).Replace("\"c, IO.Path.DirectorySeparatorChar))

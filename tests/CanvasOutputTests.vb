@@ -46,6 +46,7 @@ Public Class CanvasOutputTests
                 f3.ToolStripButton1.PerformClick()
                 Assert.Single(seen)
                 Assert.True(f3.Visible AndAlso Not f3.IsDisposed)
+                Assert.True(CType(DefaultForm("Form1"), Form1).f3_OPen)
                 Assert.Equal(before, File.ReadAllText(presets))
                 AnswerDialogs("Yes")
                 f3.ToolStripButton1.PerformClick()

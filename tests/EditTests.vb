@@ -124,10 +124,18 @@ Public Class EditTests
             Sub(f3)
                 Dim p As Point = PlaceAndEdit(f3)
                 f3.RadioButton51.Checked = True
-                f3.NumericUpDown22.Value = 60 : f3.NumericUpDown23.Value = 50
+                f3.NumericUpDown22.Value = 50 : f3.NumericUpDown23.Value = 50
                 PClick(f3.PictureBox1, p.X + 50, p.Y + 40)
                 AnswerDialogs("file:" & saved, "OK")
                 f3.Button2.PerformClick()
+                ' a second crop under the same name replaces the first (the overwrite taken as confirmed)
+                f3.Button3.PerformClick()
+                f3.NumericUpDown22.Value = 60
+                PClick(f3.PictureBox1, p.X + 50, p.Y + 40)
+                f3.SaveFileDialog1.OverwritePrompt = False
+                Dim seen As List(Of String) = AnswerDialogs("file:" & saved, "OK")
+                f3.Button2.PerformClick()
+                Assert.Equal(2, seen.Count)
                 Assert.Equal(1, UBound(f3.mySamunaile, 2))
             End Sub)
         Assert.Equal("PNG", Text.Encoding.ASCII.GetString(File.ReadAllBytes(saved), 1, 3))

@@ -111,6 +111,8 @@ Public Class IconTests
         Img(Path.Combine(root, "gazou", "lr.png"), 80, 40, Color.Blue, Color.Red, New Rectangle(0, 0, 20, 40))
         Run(root,
             Sub(f3)
+                f3.TrackBar2.Value = 270 : Raise(f3.TrackBar2, "OnScroll", EventArgs.Empty)
+                Assert.Equal("90", f3.Label3.Text)         'as the 90 button shows that position
                 f3.Button33.PerformClick()
                 Assert.Equal("-90", f3.Label3.Text)
                 Place(f3, "lr.png", 200, 200)

@@ -90,6 +90,10 @@ Public Class TextTests
                 f3.CheckBox5.Checked = True
                 Assert.True(f3.CheckBox5.Checked)
                 Assert.Equal("a　b｜c", f3.sentence_In)
+                ' only spaces, one character at a time: nothing to take
+                f3.RichTextBox1.Text = "  "
+                f3.TabControl2.SelectedIndex = 3
+                Assert.Equal("", f3.sentence_In)
             End Sub)
     End Sub
 
@@ -112,6 +116,11 @@ Public Class TextTests
                 ClickAt(f3, 220, 100)
                 Assert.Equal({"A", "C"}, Items(f3).Select(Function(i) f3.strMoji(0, i)))
                 Assert.True(Ink(f3, New Rectangle(160, 50, 80, 80)) > 100)
+                ' with the box cleared, both ways of taking back still work
+                f3.Button14.PerformClick()
+                f3.Button20.PerformClick()
+                f3.Button19.PerformClick()
+                Assert.Empty(Items(f3))
             End Sub)
     End Sub
 
@@ -133,6 +142,39 @@ Public Class TextTests
                 Assert.True(k.Count > 3)
                 Assert.Equal(k.Count, k.Select(Function(i) f3.strMoji(13, i)).Distinct().Count)
                 Assert.True(Ink(f3, New Rectangle(250, 150, 300, 300)) > 2000)
+                Assert.Equal("False/False/0/0/False/False/False/False", f3.strMoji(11, k(0)))
+                ' 半円表示: the passes up to the middle one, each once
+                f3.CheckBox23.Checked = True
+                Dim before As Integer = UBound(f3.strMoji, 2)
+                Place(f3, 400, 300)
+                Assert.Equal(CInt(360 / f3.NumericUpDown13.Value / 2) + 1, UBound(f3.strMoji, 2) - before)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReversedOrder_TheEnlargedKanjiKeepsItsSize()
+        Run(Sub(f3)
+                TextMode(f3, "AB漢")
+                f3.TabControl2.SelectedIndex = 2
+                f3.CheckBox58.Checked = True
+                f3.RadioButton12.Checked = True
+                f3.ComboBox3.Text = "40"
+                Place(f3, 300, 300)
+                Dim sizes = Items(f3).ToDictionary(Function(i) f3.strMoji(0, i), Function(i) CInt(f3.strMoji(4, i)))
+                Assert.True(sizes("漢") > sizes("A"), String.Join(",", sizes))
+                Assert.Equal(sizes("A"), sizes("B"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Stretch_OfASingleCharacter_DrawsWithoutError()
+        Run(Sub(f3)
+                TextMode(f3, "A")
+                f3.CheckBox17.Checked = True
+                Dim asked = AnswerDialogs("Yes")
+                f3.CheckBox5.Checked = True
+                f3.PictureBox1.Refresh()
+                Assert.Empty(asked)
             End Sub)
     End Sub
 
@@ -362,6 +404,8 @@ Public Class TextTests
                 key(Keys.F1) : key(Keys.F3) : key(Keys.F3) : key(Keys.F5) : key(Keys.F5)
                 Assert.Equal({48, 99, -5}, {CInt(f3.ComboBox3.Text), f3.TrackBar4.Value, CInt(f3.NumericUpDown5.Value)})
                 Assert.Equal("-1", f3.Label22.Text)
+                For i As Integer = 1 To 20 : key(Keys.F5) : Next
+                Assert.Equal(-90, CInt(f3.NumericUpDown5.Value))
             End Sub)
     End Sub
 
