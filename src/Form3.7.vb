@@ -1095,8 +1095,9 @@ Partial Public Class Form3
                                     ' _M grows linearly from 1 at the first character to ComboBox9
                                     ' at the last, since W*(m1+1)+1-W equals W*m1+1. With
                                     ' ComboBox9 = 3 and five characters (UBound 4), W is 0.5 and
-                                    ' _M runs 1, 1.5, 2, 2.5, 3; a single character stays at 1. _M is a shared field and is put
-                                    ' back to 1 after the loop only when CheckBox17 is checked.
+                                    ' _M runs 1, 1.5, 2, 2.5, 3; a single character stays at 1. _M
+                                    ' is a shared field and is put back to 1 after the loop only
+                                    ' when CheckBox17 is checked.
                                     _M = W_setKaisu * (m1 + 1) + 1
                                     _M = _M - W_setKaisu
                                     p1_IchiY = p2_m1 - (CInt(Val(mojisize_get(0, m1))) * _M * 0.13)
@@ -1699,8 +1700,8 @@ c_am:
                                         image3.Dispose() : image4.Dispose()
 
                                     End If
-                                    ' newImg is drawn at its own pixel size, so it can be disposed on the
-                                    ' next line.
+                                    ' newImg is drawn at its own pixel size, so it can be disposed
+                                    ' on the next line.
                                     newG.DrawImage(newImg, 0, 0, newImg.Width, newImg.Height)
                                     newImg.Dispose()
                                     newG.Dispose()
