@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Banner_Gazou
 
-''' <summary>Close, new canvas, base colour, guides, reduced preview, image output and print (J2-J6, J29, J30).</summary>
+''' <summary>Close, new canvas, base colour, guides, reduced preview, image output and print.</summary>
 Public Class CanvasOutputTests
 
     ''' <summary>Picks colour <paramref name="c"/> in the colour dialog that opens next and presses OK.</summary>
@@ -23,7 +23,7 @@ Public Class CanvasOutputTests
     End Function
 
     <Fact>
-    Public Sub J2_Close_AsksWhenUnsaved_WritesChangedPresets_AndEnds()
+    Public Sub Close_AsksWhenUnsaved_WritesChangedPresets_AndEnds()
         Dim root As String = NewDataRoot()
         Using b As New Bitmap(20, 20)
             b.Save(Path.Combine(root, "gazou", "a.png"), Imaging.ImageFormat.Png)
@@ -56,7 +56,7 @@ Public Class CanvasOutputTests
     End Sub
 
     <Fact>
-    Public Sub J3_NewCanvas_FromListRow_ResizesAndClears()
+    Public Sub NewCanvas_FromListRow_ResizesAndClears()
         RunApp(NewDataRoot(),
             Sub(f3)
                 f3.ToolStripButton9.PerformClick()
@@ -72,7 +72,7 @@ Public Class CanvasOutputTests
     End Sub
 
     <Fact>
-    Public Sub J3_NewCanvas_NoRow_OrAnsweredNo_KeepsCanvas()
+    Public Sub NewCanvas_NoRow_OrAnsweredNo_KeepsCanvas()
         RunApp(NewDataRoot(),
             Sub(f3)
                 f3.ToolStripButton9.PerformClick()
@@ -89,7 +89,7 @@ Public Class CanvasOutputTests
     End Sub
 
     <Fact>
-    Public Sub J4_BaseColour_ChangedThenBlanked()
+    Public Sub BaseColour_ChangedThenBlanked()
         RunApp(NewDataRoot(),
             Sub(f3)
                 ChooseColor(f3.ColorDialog1, Color.Red)
@@ -102,7 +102,7 @@ Public Class CanvasOutputTests
     End Sub
 
     <Fact>
-    Public Sub J5_Guides_ShowAndHide()
+    Public Sub Guides_ShowAndHide()
         RunApp(NewDataRoot(),
             Sub(f3)
                 Mouse(f3.PictureBox1, "Move", 100, 100)
@@ -119,7 +119,7 @@ Public Class CanvasOutputTests
     End Sub
 
     <Fact>
-    Public Sub J6_ReducedPreview_Scales_Redraws_Closes()
+    Public Sub ReducedPreview_Scales_Redraws_Closes()
         RunApp(NewDataRoot(),
             Sub(f3)
                 For Each m In New (ToolStripMenuItem, Integer)() {
@@ -140,7 +140,7 @@ Public Class CanvasOutputTests
     End Sub
 
     <Fact>
-    Public Sub J29_ImageOutput_PngTransparent_Jpg_Gif_FolderRemembered()
+    Public Sub ImageOutput_PngTransparent_Jpg_Gif_FolderRemembered()
         Dim dir As String = Path.Combine(NewDataRoot(), "out")
         Directory.CreateDirectory(dir)
         RunApp(NewDataRoot(),
@@ -166,7 +166,7 @@ Public Class CanvasOutputTests
     End Sub
 
     <Fact>
-    Public Sub J30_Print_PreviewPageSetupPrint_PdfShowsCanvasInMargins()
+    Public Sub Print_PreviewPageSetupPrint_PdfShowsCanvasInMargins()
         Dim pdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim started As DateTime = DateTime.Now
         RunApp(NewDataRoot(),

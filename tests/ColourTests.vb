@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports Banner_Gazou
 
-''' <summary>Colour jobs J26-J28: presets, swatches 7-18, the eyedropper and its palette.</summary>
+''' <summary>Colour jobs: presets, swatches 7-18, the eyedropper and its palette.</summary>
 Public Class ColourTests
 
     ' --- the user's hand: clicks, mouse releases and answers to the dialogs the program opens ---
@@ -68,7 +68,7 @@ Public Class ColourTests
     ' --- jobs ---
 
     <Fact>
-    Public Sub J26_PresetSetThroughColorDialog_IsBackAfterRestart()
+    Public Sub PresetSetThroughColorDialog_IsBackAfterRestart()
         Dim root As String = NewDataRoot()
         Dim picked As Color
         RunApp(root,
@@ -87,7 +87,7 @@ Public Class ColourTests
     End Sub
 
     <Fact>
-    Public Sub J27_SwatchesColourText_Edge_Shadow_AndEdgeShadowAreBackAfterRestart()
+    Public Sub SwatchesColourText_Edge_Shadow_AndEdgeShadowAreBackAfterRestart()
         Dim root As String = NewDataRoot()
         RunApp(root,
             Sub(f3)
@@ -115,7 +115,7 @@ Public Class ColourTests
     End Sub
 
     <Fact>
-    Public Sub J28_Eyedropper_PicksFromPaletteAndCanvas_AndSetsPresetEdgeShadowGradient()
+    Public Sub Eyedropper_PicksFromPaletteAndCanvas_AndSetsPresetEdgeShadowGradient()
         RunApp(NewDataRoot(),
             Sub(f3)
                 TextMode(f3)

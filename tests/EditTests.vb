@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Banner_Gazou
 
-''' <summary>Edit mode: crop (J23), a crop registered as an icon (J24), colour edit of a placed image (J25).</summary>
+''' <summary>Edit mode: crop, a crop registered as an icon, colour edit of a placed image.</summary>
 Public Class EditTests
 
     Private Shared ReadOnly Red As Color = Color.FromArgb(255, 0, 0), Green As Color = Color.FromArgb(0, 160, 0)
@@ -65,7 +65,7 @@ Public Class EditTests
     End Function
 
     <Fact>
-    Public Sub J23_DragCrop_ShrinksCanvasToTheArea_AndRedoRestoresIt()
+    Public Sub DragCrop_ShrinksCanvasToTheArea_AndRedoRestoresIt()
         RunApp(NewRoot(),
             Sub(f3)
                 Dim p As Point = PlaceAndEdit(f3)
@@ -117,7 +117,7 @@ Public Class EditTests
     End Sub
 
     <Fact>
-    Public Sub J24_IconniToroku_SavesTheCropIntoGazouAsPng()
+    Public Sub IconniToroku_SavesTheCropIntoGazouAsPng()
         Dim root As String = NewRoot()
         Dim saved As String = Path.Combine(root, "gazou", "cut.png")
         RunApp(root,
@@ -179,7 +179,7 @@ Public Class EditTests
     End Sub
 
     <Fact>
-    Public Sub J25_ColourEdit_ChangesTheClickedColour_UndoThenRegistersNameN()
+    Public Sub ColourEdit_ChangesTheClickedColour_UndoThenRegistersNameN()
         Dim root As String = NewRoot()
         RunApp(root,
             Sub(f3)

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Banner_Gazou
 
-''' <summary>Icon mode (J17-J22): place icons and photos, the icon library, icon edit, the eraser, background shapes.</summary>
+''' <summary>Icon mode: place icons and photos, the icon library, icon edit, the eraser, background shapes.</summary>
 Public Class IconTests
 
     ''' <summary>An image of <paramref name="back"/> with <paramref name="part"/> filled in <paramref name="fore"/>; .jpg is saved as JPEG.</summary>
@@ -82,7 +82,7 @@ Public Class IconTests
     End Function
 
     <Fact>
-    Public Sub J17_PlaceIcon_WithSizeAndHeight()
+    Public Sub PlaceIcon_WithSizeAndHeight()
         Dim root As String = NewDataRoot()
         Img(Path.Combine(root, "gazou", "lr.png"), 80, 40, Color.Blue, Color.Red, New Rectangle(0, 0, 20, 40))
         Run(root,
@@ -184,7 +184,7 @@ Public Class IconTests
     End Sub
 
     <Fact>
-    Public Sub J18_PhotoSwitch_ListsTheChosenFolder_ResetAsksAgain()
+    Public Sub PhotoSwitch_ListsTheChosenFolder_ResetAsksAgain()
         Dim root As String = NewDataRoot()
         Dim photos As String = Path.Combine(root, "photos")
         Directory.CreateDirectory(photos)
@@ -212,7 +212,7 @@ Public Class IconTests
     End Sub
 
     <Fact>
-    Public Sub J19_IconImport_CopiesIntoGazou_IconDelete_RemovesThePickedFile()
+    Public Sub IconImport_CopiesIntoGazou_IconDelete_RemovesThePickedFile()
         Dim root As String = NewDataRoot()
         Img(Path.Combine(root, "gazou", "a.png"), 50, 50, Color.Blue)
         Img(Path.Combine(root, "new.png"), 50, 50, Color.Cyan)
@@ -254,7 +254,7 @@ Public Class IconTests
     End Sub
 
     <Fact>
-    Public Sub J20_IconEdit_SelectDragArrowsUndoClose()
+    Public Sub IconEdit_SelectDragArrowsUndoClose()
         Run(TwoIconsRoot(),
             Sub(f3)
                 TwoIconsEditB(f3)
@@ -343,7 +343,7 @@ Public Class IconTests
     End Sub
 
     <Fact>
-    Public Sub J21_Eraser_LastOff_Revive_ClearAll()
+    Public Sub Eraser_LastOff_Revive_ClearAll()
         Run(TwoIconsRoot(),
             Sub(f3)
                 TwoIconsEditB(f3)
@@ -373,7 +373,7 @@ Public Class IconTests
     End Sub
 
     <Fact>
-    Public Sub J22_BackgroundShapes_ListPlaceImportDelete()
+    Public Sub BackgroundShapes_ListPlaceImportDelete()
         Dim root As String = NewDataRoot()
         Img(Path.Combine(root, "zukei", "s1.png"), 60, 60, Color.Orange)
         Img(Path.Combine(root, "s2.png"), 40, 40, Color.Green)

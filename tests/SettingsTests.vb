@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Banner_Gazou
 
-''' <summary>J31: the settings are saved when the program ends and are back when it starts again.</summary>
+''' <summary>The settings are saved when the program ends and are back when it starts again.</summary>
 Public Class SettingsTests
 
     ''' <summary>
@@ -9,7 +9,7 @@ Public Class SettingsTests
     ''' on exit), with its settings file under a fresh HOME; input through xdotool on the test's display.
     ''' </summary>
     <Fact>
-    Public Sub J31_ProgramSavesSettingsOnExit_AndReadsThemOnRestart()
+    Public Sub ProgramSavesSettingsOnExit_AndReadsThemOnRestart()
         Dim home As String = Path.Combine(Path.GetTempPath(), "bg-home-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(home)
         ' 文字 (Alt+M), F2 (size +4), 終了: 48 + 4 = 52; after a restart with nothing changed, 52 again.

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Banner_Gazou
 
-''' <summary>Text jobs J7-J16 (文字 mode), run through Form3 as Form1 opens it.</summary>
+''' <summary>Text jobs (文字 mode), run through Form3 as Form1 opens it.</summary>
 Public Class TextTests
 
     Private Shared Sub Mouse(f3 As Form3, what As String, x As Integer, y As Integer, Optional b As MouseButtons = MouseButtons.Left)
@@ -64,7 +64,7 @@ Public Class TextTests
     End Function
 
     <Fact>
-    Public Sub J7_HorizontalText_IsDrawnWhereClicked_InTheChosenColour()
+    Public Sub HorizontalText_IsDrawnWhereClicked_InTheChosenColour()
         Run(Sub(f3)
                 TextMode(f3, "Banner")
                 Assert.Equal(0, Ink(f3, New Rectangle(250, 250, 300, 100)))
@@ -98,7 +98,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J8_OneCharacterPerClick_SkipAndTakeBack()
+    Public Sub OneCharacterPerClick_SkipAndTakeBack()
         Run(Sub(f3)
                 TextMode(f3, "ABC")
                 f3.TabControl2.SelectedIndex = 3
@@ -125,7 +125,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J9_ShapedText_ArcReversedInColourOrder_AndFireworks()
+    Public Sub ShapedText_ArcReversedInColourOrder_AndFireworks()
         Run(Sub(f3)
                 TextMode(f3, "ABCDE")
                 f3.TabControl2.SelectedIndex = 4
@@ -179,7 +179,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J10_3DText_KindHeightAndEdgeButton()
+    Public Sub Text3D_KindHeightAndEdgeButton()
         Run(Sub(f3)
                 TextMode(f3, "3D")
                 f3.TabControl2.SelectedIndex = 1
@@ -211,7 +211,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J11_EdgeAndShadow_InTheirColours_AndRingFrames()
+    Public Sub EdgeAndShadow_InTheirColours_AndRingFrames()
         Run(Sub(f3)
                 TextMode(f3, "Edge")
                 f3.CheckBox11.Checked = True
@@ -233,7 +233,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J12_PatternFill_GradientTakesThePaletteColour()
+    Public Sub PatternFill_GradientTakesThePaletteColour()
         Run(Sub(f3)
                 TextMode(f3, "Grad")
                 f3.TabControl2.SelectedIndex = 0
@@ -251,7 +251,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J12_PatternFill_TextureFromZukeiSph()
+    Public Sub PatternFill_TextureFromZukeiSph()
         ' a 2-colour striped texture (red over blue) in zukei/sph, listed in ListView3 on start
         Dim root As String = NewDataRoot()
         Using bmp As New Bitmap(40, 40), g As Graphics = Graphics.FromImage(bmp)
@@ -274,7 +274,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J13_TextEdit_SelectDragUndoResizeDelete()
+    Public Sub TextEdit_SelectDragUndoResizeDelete()
         Run(Sub(f3)
                 Dim a As Integer = EditAB(f3), b As Integer = Items(f3)(1)
                 Dim bx As Integer = CInt(f3.strMoji(1, b))
@@ -329,7 +329,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J14_EraserSetEraserLastSetRestoreAndClearAll()
+    Public Sub EraserSetEraserLastSetRestoreAndClearAll()
         Run(Sub(f3)
                 TextMode(f3, "AB")
                 Place(f3, 300, 300) : Place(f3, 300, 420)
@@ -354,7 +354,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J15_ClipboardText_CopyClearPaste()
+    Public Sub ClipboardText_CopyClearPaste()
         Run(Sub(f3)
                 TextMode(f3, "Copy")
                 ' A picture on the clipboard, owned by another program: the paste leaves the text as it is.
@@ -387,7 +387,7 @@ Public Class TextTests
     End Sub
 
     <Fact>
-    Public Sub J16_FunctionKeys_InIconAndTextMode()
+    Public Sub FunctionKeys_InIconAndTextMode()
         Run(Sub(f3)
                 Dim key = Sub(k As Keys) GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic) _
                               .Invoke(f3, New Object() {New KeyEventArgs(k)})
