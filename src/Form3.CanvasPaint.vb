@@ -173,24 +173,24 @@ Partial Public Class Form3
                         ' other than "0", are skipped.
                         For a1 As Integer = 1 To UBound(strIcon, 2)
                             If strIcon(0, a1) = "" OrElse strIcon(5, a1) <> "0" Then Continue For
-                            Dim y_int As Integer
-                            y_int = 10
-                            ' y_int is the left edge of the icon being edited, or 10 when
+                            Dim hen_x As Integer
+                            hen_x = 10
+                            ' hen_x is the left edge of the icon being edited, or 10 when
                             ' Icon_Hen_No is past the end. When row 11 is "True", the left edge is
                             ' row 1 minus the row 8 width.
                             If Icon_Hen_No <= UBound(strIcon, 2) Then
-                                y_int = strIcon(1, Icon_Hen_No)
+                                hen_x = strIcon(1, Icon_Hen_No)
 
                                 If strIcon(11, Icon_Hen_No) = "True" Then
-                                    y_int = CInt(strIcon(1, Icon_Hen_No)) - CInt(strIcon(8, Icon_Hen_No))
+                                    hen_x = CInt(strIcon(1, Icon_Hen_No)) - CInt(strIcon(8, Icon_Hen_No))
                                 End If
                             End If
 
                             ' The left edge of icon a1, with the same row 11 rule.
-                            Dim y As Int32
-                            y = strIcon(1, a1)
+                            Dim icon_x As Int32
+                            icon_x = strIcon(1, a1)
                             If strIcon(11, a1) = "True" Then
-                                y = CInt(strIcon(1, a1)) - CInt(strIcon(8, a1))
+                                icon_x = CInt(strIcon(1, a1)) - CInt(strIcon(8, a1))
 
                             End If
 
@@ -198,23 +198,23 @@ Partial Public Class Form3
                             If CheckBox33.Checked = True OrElse (Icon_Hen_No = UBound(strIcon, 2) AndAlso Me.Cursor <> Cursors.Default) Then
                                 If Panel7.Visible = False AndAlso (Icon_Hen_No <> UBound(strIcon, 2) OrElse Me.Cursor = Cursors.Default) Then
 
-                                    e.Graphics.DrawRectangle(Pens.Blue, y, CInt(strIcon(2, a1)), CInt(strIcon(8, a1)), CInt(strIcon(9, a1)))
-                                    e.Graphics.DrawString("(" & a1 & ")" & Dir(strIcon(0, a1)), Fo2, Brushes.Blue, y + 10, CInt(strIcon(2, a1)) + 10)
+                                    e.Graphics.DrawRectangle(Pens.Blue, icon_x, CInt(strIcon(2, a1)), CInt(strIcon(8, a1)), CInt(strIcon(9, a1)))
+                                    e.Graphics.DrawString("(" & a1 & ")" & Dir(strIcon(0, a1)), Fo2, Brushes.Blue, icon_x + 10, CInt(strIcon(2, a1)) + 10)
                                 End If
 
                                 ' The dashed box is 5 px smaller than the icon. A 30 × 30 handle
                                 ' sits 35 px in from the right and bottom edges.
                                 If (Icon_hennshu_FL = True AndAlso Icon_Hen_No = a1) OrElse (Icon_Hen_No = UBound(strIcon, 2) AndAlso Me.Cursor <> Cursors.Default) Then '編集画面を開いている場合
 
-                                    e.Graphics.DrawRectangle(p3, y_int, CInt(strIcon(2, Icon_Hen_No)), CInt(strIcon(8, Icon_Hen_No)) - 5, CInt(strIcon(9, Icon_Hen_No)) - 5)
+                                    e.Graphics.DrawRectangle(p3, hen_x, CInt(strIcon(2, Icon_Hen_No)), CInt(strIcon(8, Icon_Hen_No)) - 5, CInt(strIcon(9, Icon_Hen_No)) - 5)
 
 
-                                    e.Graphics.DrawRectangle(p3, y_int + CInt(strIcon(8, Icon_Hen_No)) - 35, CInt(strIcon(2, Icon_Hen_No)) + CInt(strIcon(9, Icon_Hen_No)) - 35, 30, 30)
+                                    e.Graphics.DrawRectangle(p3, hen_x + CInt(strIcon(8, Icon_Hen_No)) - 35, CInt(strIcon(2, Icon_Hen_No)) + CInt(strIcon(9, Icon_Hen_No)) - 35, 30, 30)
 
                                     Dim x1 As Int32
                                     ' Centres the 210 px bar over the icon. For a 100 px wide icon
                                     ' it starts 55 px left of the icon.
-                                    x1 = y_int - CInt((210 - CInt(Val(strIcon(8, Icon_Hen_No)))) / 2)
+                                    x1 = hen_x - CInt((210 - CInt(Val(strIcon(8, Icon_Hen_No)))) / 2)
 
                                     e.Graphics.FillRectangle(Brushes.PowderBlue, x1, CInt(strIcon(2, Icon_Hen_No)) - 30, 210, 30)
 
@@ -266,8 +266,8 @@ Partial Public Class Form3
 
                                 ' Eraser mode: every placed icon gets a red box with its index and
                                 ' file name.
-                                e.Graphics.DrawRectangle(Pens.Red, y, CInt(strIcon(2, a1)), CInt(strIcon(8, a1)), CInt(strIcon(9, a1)))
-                                e.Graphics.DrawString("(" & a1 & ")" & Dir(strIcon(0, a1)), Fo2, Brushes.Red, y + 10, CInt(strIcon(2, a1)) + 10)
+                                e.Graphics.DrawRectangle(Pens.Red, icon_x, CInt(strIcon(2, a1)), CInt(strIcon(8, a1)), CInt(strIcon(9, a1)))
+                                e.Graphics.DrawString("(" & a1 & ")" & Dir(strIcon(0, a1)), Fo2, Brushes.Red, icon_x + 10, CInt(strIcon(2, a1)) + 10)
 
                             End If
 
@@ -500,8 +500,6 @@ Partial Public Class Form3
                     moji_Wide_get = CInt(ComboBox3.Text)
                     If CheckBox19.Checked = True Then
 
-                        Dim moji_Color2 As SolidBrush
-                        moji_Color2 = New SolidBrush(Color.FromArgb(255, 255, 255, 255))
                         Dim moji_Color3 As New Pen(Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), 4)
                         ' Label19 is counted from 1, while the colour slots passed to color_Change
                         ' start at 0.
@@ -574,7 +572,6 @@ Partial Public Class Form3
                         ' scales with both settings.
                         moji_Wide3 = (NumericUpDown30.Value / 50) * (Val(ComboBox3.Text) / 44) * 22
 
-                        Dim moji_Ran As Int16 = 0
 
 
                         colorstopFl = True
@@ -1331,15 +1328,15 @@ c_pp:
                             If RadioButton30.Checked = True Then
                                 Dim fuchi_Val_win As SolidBrush
                                 fuchi_Val_win = New SolidBrush(Color.FromArgb(255, color_R1, color_G1, color_B1))
-                                Dim color_A2, color_B2, color_C2 As Int16
-                                color_A2 = color_R1
-                                color_B2 = color_G1
-                                color_C2 = color_B1
+                                Dim layer_R, layer_G, layer_B As Int16
+                                layer_R = color_R1
+                                layer_G = color_G1
+                                layer_B = color_B1
                                 Dim fuchi_Val As Int16
                                 fuchi_Val = 30 - TrackBar7.Value
                                 Dim Porder As Int16
                                 Dim Porder_W As Int16
-                                Porder_W = color_A2 + color_B2 + color_C2
+                                Porder_W = layer_R + layer_G + layer_B
                                 Porder = 30
                                 ' Colours whose R+G+B exceeds 200 start 150 darker, others 30
                                 ' darker, and each layer lightens by fuchi_Val. For 100/100/100
@@ -1348,17 +1345,17 @@ c_pp:
                                     Porder = 150
                                 End If
                                 For i As Int16 = 1 To NumericUpDown21.Value
-                                    color_A2 = (color_R1 - Porder) + (fuchi_Val * i)
-                                    If color_A2 < 0 Then color_A2 = 0
-                                    If color_A2 > 255 Then color_A2 = 255
-                                    color_B2 = (color_G1 - Porder) + (fuchi_Val * i)
-                                    If color_B2 < 0 Then color_B2 = 0
-                                    If color_B2 > 255 Then color_B2 = 255
-                                    color_C2 = (color_B1 - Porder) + (fuchi_Val * i)
-                                    If color_C2 < 0 Then color_C2 = 0
-                                    If color_C2 > 255 Then color_C2 = 255
+                                    layer_R = (color_R1 - Porder) + (fuchi_Val * i)
+                                    If layer_R < 0 Then layer_R = 0
+                                    If layer_R > 255 Then layer_R = 255
+                                    layer_G = (color_G1 - Porder) + (fuchi_Val * i)
+                                    If layer_G < 0 Then layer_G = 0
+                                    If layer_G > 255 Then layer_G = 255
+                                    layer_B = (color_B1 - Porder) + (fuchi_Val * i)
+                                    If layer_B < 0 Then layer_B = 0
+                                    If layer_B > 255 Then layer_B = 255
                                     fuchi_Val_win.Dispose()
-                                    fuchi_Val_win = New SolidBrush(Color.FromArgb(255, color_A2, color_B2, color_C2))
+                                    fuchi_Val_win = New SolidBrush(Color.FromArgb(255, layer_R, layer_G, layer_B))
 
 
                                     Dim m3 As Matrix = New Matrix()
@@ -1379,14 +1376,14 @@ c_pp:
 
                                     Dim fuchi3 As Pen
                                     fuchi3 = New Pen(Color.FromArgb(255, color_R1, color_G1, color_B1), 2)
-                                    Dim color_A2, color_B2, color_C2 As Int16
-                                    color_A2 = color_R1
-                                    color_B2 = color_G1
-                                    color_C2 = color_B1
+                                    Dim layer_R, layer_G, layer_B As Int16
+                                    layer_R = color_R1
+                                    layer_G = color_G1
+                                    layer_B = color_B1
                                     Dim fuchi_Val As Int16
                                     fuchi_Val = TrackBar7.Value - 3
                                     Dim Porder, Porder_W, fuchi_size3 As Int16
-                                    Porder_W = color_A2 + color_B2 + color_C2
+                                    Porder_W = layer_R + layer_G + layer_B
                                     Porder = 30
                                     ' The threshold is reversed from the layered fill above. Here
                                     ' colours whose channels add up to less than 200 are lifted by
@@ -1407,21 +1404,21 @@ c_pp:
                                     ' With a base width of 3 and 4 layers, the widths are 7, 6, 5
                                     ' and 4.
                                     For i As Int16 = NumericUpDown21.Value To 1 Step -1
-                                        color_A2 = (color_R1 + Porder)
-                                        color_B2 = (color_G1 + Porder)
-                                        color_C2 = (color_B1 + Porder)
-                                        color_A2 = (color_A2 - (fuchi_Val * i))
-                                        If color_A2 < 0 Then color_A2 = 0
-                                        If color_A2 > 255 Then color_A2 = 255
-                                        color_B2 = (color_B2 - (fuchi_Val * i))
-                                        If color_B2 < 0 Then color_B2 = 0
-                                        If color_B2 > 255 Then color_B2 = 255
-                                        color_C2 = (color_C2 - (fuchi_Val * i))
-                                        If color_C2 < 0 Then color_C2 = 0
-                                        If color_C2 > 255 Then color_C2 = 255
+                                        layer_R = (color_R1 + Porder)
+                                        layer_G = (color_G1 + Porder)
+                                        layer_B = (color_B1 + Porder)
+                                        layer_R = (layer_R - (fuchi_Val * i))
+                                        If layer_R < 0 Then layer_R = 0
+                                        If layer_R > 255 Then layer_R = 255
+                                        layer_G = (layer_G - (fuchi_Val * i))
+                                        If layer_G < 0 Then layer_G = 0
+                                        If layer_G > 255 Then layer_G = 255
+                                        layer_B = (layer_B - (fuchi_Val * i))
+                                        If layer_B < 0 Then layer_B = 0
+                                        If layer_B > 255 Then layer_B = 255
 
                                         fuchi3.Dispose()
-                                        fuchi3 = New Pen(Color.FromArgb(255, color_A2, color_B2, color_C2), (fuchi_size3 + i))
+                                        fuchi3 = New Pen(Color.FromArgb(255, layer_R, layer_G, layer_B), (fuchi_size3 + i))
 
                                         e.Graphics.DrawPath(fuchi3, gra_moji)
                                     Next
@@ -1438,16 +1435,16 @@ c_pp:
                                     ' The gradient rectangle is 1.5 by 1.3 times the font size at
                                     ' the glyph's top-left. Outside it the brush repeats.
                                     rec1 = New Rectangle(moji_xichi - p1_Ichix, moji_yichi - p1_IchiY, Val(ComboBox3.Text) * border1, Val(ComboBox3.Text) * border2)
-                                    Dim green_blue As LinearGradientBrush
-                                    green_blue = New LinearGradientBrush(rec1, Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), LinearGradientMode.Vertical)
+                                    Dim grad_brush As LinearGradientBrush
+                                    grad_brush = New LinearGradientBrush(rec1, Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), LinearGradientMode.Vertical)
 
                                     ' "縦" selects LinearGradientMode.Horizontal, where the colour
                                     ' changes left to right. "斜" selects ForwardDiagonal, and any
                                     ' other text keeps Vertical.
                                     If ComboBox10.Text = "縦" Then
-                                        green_blue = New LinearGradientBrush(rec1, Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), LinearGradientMode.Horizontal)
+                                        grad_brush = New LinearGradientBrush(rec1, Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), LinearGradientMode.Horizontal)
                                     ElseIf ComboBox10.Text = "斜" Then
-                                        green_blue = New LinearGradientBrush(rec1, Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), LinearGradientMode.ForwardDiagonal)
+                                        grad_brush = New LinearGradientBrush(rec1, Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), LinearGradientMode.ForwardDiagonal)
 
                                     End If
 
@@ -1455,7 +1452,7 @@ c_pp:
                                         ' ColorBlend positions must run from 0 to 1 in rising
                                         ' order. TrackBar6/10 is the middle stop, so it must stay
                                         ' within 0 to 1.
-                                        green_blue.InterpolationColors = New ColorBlend(3) With {
+                                        grad_brush.InterpolationColors = New ColorBlend(3) With {
                                             .Colors = New Color() {Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B), Label50.BackColor, Color.FromArgb(CInt(moji_tomei), color_R, color_G, color_B)},
                                             .Positions = New Single() {0.0F, bordel, 1.0F}}
                                     End If
@@ -1472,7 +1469,7 @@ c_pp:
                                         e.Graphics.DrawPath(fuch_color, gra_moji)
                                     End If
 
-                                    e.Graphics.FillPath(green_blue, gra_moji)
+                                    e.Graphics.FillPath(grad_brush, gra_moji)
                                     If CheckBox55.Checked = True Then
                                         e.Graphics.DrawPath(moji_Color4, gra_moji) 'fuchi_sizeの色と１番外側（フチ）は同じ色
                                     End If
@@ -1480,7 +1477,7 @@ c_pp:
                                         e.Graphics.DrawPath(moji_Color5, gra_moji) 'fuchi_sizeの色と１番外側（フチ）は同じ色
                                     End If
 
-                                    green_blue.Dispose()
+                                    grad_brush.Dispose()
                                 Else
                                     If CheckBox56.Checked = True AndAlso CheckBox11.Checked = True Then
                                         e.Graphics.DrawPath(moji_Color6, gra_moji)
@@ -1573,7 +1570,6 @@ c_am:
 
                         font2.Dispose()
                         moji_Color.Dispose()
-                        moji_Color2.Dispose()
                         moji_Color3.Dispose()
                         kage_moji.Dispose()
                         kage_color.Dispose()

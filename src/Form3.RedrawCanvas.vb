@@ -73,7 +73,7 @@ Partial Public Class Form3
 
                             Dim icon_img As Bitmap = New Bitmap(strIcon(0, i).Replace("\"c, IO.Path.DirectorySeparatorChar))
                             Dim ko_Icon As Bitmap
-                            Dim xa As Single
+                            Dim kakudo As Single
                             ko_Icon = New Bitmap(icon_img, CInt(strIcon(8, i)), CInt(strIcon(9, i)))
 
                             '白色を透過処理する特定パス、特定拡張子ファイル
@@ -99,8 +99,8 @@ Partial Public Class Form3
                                 End If
                             End If
 
-                            xa = strIcon(10, i)
-                            g.RotateTransform(xa + 0)
+                            kakudo = strIcon(10, i)
+                            g.RotateTransform(kakudo + 0)
 
                             If CBool(strIcon(11, i)) = True Then
                                 ' A negative width with the left edge at +w/2 flips the icon
@@ -138,16 +138,15 @@ Partial Public Class Form3
             Dim st_Joutai() As String
 
             Dim mySaku2 As Integer
-            Dim MyHaatie As HatchBrush
+            Dim myHatch As HatchBrush
             Dim Text_Brush, Text_Brush_white, Text_Brush_Shadow As SolidBrush
-            Dim BMRDstr_outline, BMRDstr_outlinex, Heafie_Outline, Onaga_Outline, Onaga_Outline2 As Pen
+            Dim waku_Outline, fuchi_Outline, hatch_Outline, Onaga_Outline, Onaga_Outline2 As Pen
             Dim Text_Color_Outline, Text_Color_Outline2 As Pen
             Dim myGpath As GraphicsPath
             Dim myFontFamily As FontFamily
             Dim OX As Short
-            Dim OY As String
             Dim OnagaSide As Boolean
-            Dim Ohsaifise, rprop_ahu, RateKanbairitu As Single
+            Dim yoko_Bairitu, tate_Bairitu, RateKanbairitu As Single
             Dim kagamiRect As Rectangle
 
             ' Only entries with column 5 "0" and non-empty text are drawn.
@@ -181,20 +180,19 @@ Partial Public Class Form3
                         jyoutaiGreen = CInt(mySaku(2))
                         jyoutaiBlue = CInt(mySaku(3))
                     End If
-                    MyHaatie = New HatchBrush(CType(style_Settei, Drawing2D.HatchStyle), Color.FromArgb(CInt(font_Koutai(0)), jyoutaiRed, jyoutaiGreen, jyoutaiBlue), Color.FromArgb(CInt(font_Koutai(0)), CInt(font_Koutai(1)), CInt(font_Koutai(2)), CInt(font_Koutai(3))))
+                    myHatch = New HatchBrush(CType(style_Settei, Drawing2D.HatchStyle), Color.FromArgb(CInt(font_Koutai(0)), jyoutaiRed, jyoutaiGreen, jyoutaiBlue), Color.FromArgb(CInt(font_Koutai(0)), CInt(font_Koutai(1)), CInt(font_Koutai(2)), CInt(font_Koutai(3))))
 
                     Text_Brush = New SolidBrush(Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))))
                     Text_Brush_white = New SolidBrush(Color.FromArgb(255, 255, 255, 255))
-                    BMRDstr_outline = New Pen(Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), CSng(4))
+                    waku_Outline = New Pen(Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), CSng(4))
 
                     Shadow = strMoji(17, i).Split("/"c)
                     OX = CInt(Shadow(0))
-                    OY = Shadow(1)
                     OnagaSide = CBool(Shadow(2))
-                    Heafie_Outline = New Pen(Color.FromArgb(CInt(font_Koutai(0)), CInt(font_Koutai(1)), CInt(font_Koutai(2)), CInt(font_Koutai(3))), CInt(Shadow(0)) * 2)
+                    hatch_Outline = New Pen(Color.FromArgb(CInt(font_Koutai(0)), CInt(font_Koutai(1)), CInt(font_Koutai(2)), CInt(font_Koutai(3))), CInt(Shadow(0)) * 2)
                     If style_Settei < 53 Then
-                        Heafie_Outline.Dispose()
-                        Heafie_Outline = New Pen(MyHaatie, CInt(Shadow(0)) * 2)
+                        hatch_Outline.Dispose()
+                        hatch_Outline = New Pen(myHatch, CInt(Shadow(0)) * 2)
                     End If
                     ' The outer pen is ceiling(shadow width x 2.4) wide. Width 5 gives 12.
                     Onaga_Outline = New Pen(Color.FromArgb(CInt(font_Koutai(0)), CInt(sideA(1)), CInt(sideA(2)), CInt(sideA(3))), CInt(Math.Ceiling(Val(Shadow(0)) * 2.4)))
@@ -243,7 +241,7 @@ Partial Public Class Form3
                                     ' The frame is 34% larger than the stored text box, set back
                                     ' by the font size and by 17% of the height. 100x50 becomes
                                     ' 134x67.
-                                    g.FillRectangle(MyHaatie, CInt(Val(strMoji(1, i))) - CInt(Val(strMoji(4, i))), CInt(strMoji(2, i)) - CInt(strMoji(4, i)) - Math.Ceiling(CInt(CDbl(jyoutai_OutLine(3)) * 0.17)), CInt(Val(jyoutai_OutLine(2))) + CInt(Math.Ceiling(Val(CDbl(jyoutai_OutLine(2)) * 0.34))), CInt(CDbl(jyoutai_OutLine(3)) * 1.34))
+                                    g.FillRectangle(myHatch, CInt(Val(strMoji(1, i))) - CInt(Val(strMoji(4, i))), CInt(strMoji(2, i)) - CInt(strMoji(4, i)) - Math.Ceiling(CInt(CDbl(jyoutai_OutLine(3)) * 0.17)), CInt(Val(jyoutai_OutLine(2))) + CInt(Math.Ceiling(Val(CDbl(jyoutai_OutLine(2)) * 0.34))), CInt(CDbl(jyoutai_OutLine(3)) * 1.34))
                                     ' Field 5 means only the frame is drawn, and the text for this
                                     ' item is skipped.
                                     If CBool(jyoutai_OutLine(5)) = False Then GoTo skip_Shadow
@@ -253,9 +251,9 @@ Partial Public Class Form3
                             Else
                                 If strMoji(0, i) <> "　" Then
                                     If CBool(jyoutai_OutLine(6)) = True Then GoTo skip_Shadow
-                                    ' The 4 subtracted from the width equals the BMRDstr_outline
+                                    ' The 4 subtracted from the width equals the waku_Outline
                                     ' pen width.
-                                    g.DrawRectangle(BMRDstr_outline, CInt(strMoji(1, i)) - CInt(Val(strMoji(4, i))), CInt(strMoji(2, i)) - CInt(strMoji(4, i)) - CInt(CDbl(jyoutai_OutLine(3)) * 0.17), CInt(CDbl(jyoutai_OutLine(2)) * 1.34 - 4), CInt(CDbl(jyoutai_OutLine(3)) * 1.34))
+                                    g.DrawRectangle(waku_Outline, CInt(strMoji(1, i)) - CInt(Val(strMoji(4, i))), CInt(strMoji(2, i)) - CInt(strMoji(4, i)) - CInt(CDbl(jyoutai_OutLine(3)) * 0.17), CInt(CDbl(jyoutai_OutLine(2)) * 1.34 - 4), CInt(CDbl(jyoutai_OutLine(3)) * 1.34))
                                     If CBool(jyoutai_OutLine(5)) = True Then GoTo skip_Moji
                                 End If
 
@@ -265,7 +263,7 @@ Partial Public Class Form3
                             If CBool(jyoutai_OutLine(4)) = True Then
                                 If strMoji(0, i) <> "　" Then
                                     If CBool(jyoutai_OutLine(6)) = True Then GoTo skip_Shadow
-                                    g.FillEllipse(MyHaatie, CInt(strMoji(1, i)) - CInt(Val(strMoji(4, i))), CInt(strMoji(2, i)) - CInt(strMoji(4, i)) - CInt(CDbl(jyoutai_OutLine(3)) * 0.17), CInt(CDbl(jyoutai_OutLine(2)) * 1.34), CInt(CDbl(jyoutai_OutLine(3)) * 1.34))
+                                    g.FillEllipse(myHatch, CInt(strMoji(1, i)) - CInt(Val(strMoji(4, i))), CInt(strMoji(2, i)) - CInt(strMoji(4, i)) - CInt(CDbl(jyoutai_OutLine(3)) * 0.17), CInt(CDbl(jyoutai_OutLine(2)) * 1.34), CInt(CDbl(jyoutai_OutLine(3)) * 1.34))
                                     If CBool(jyoutai_OutLine(5)) = False Then GoTo skip_Shadow
 
                                     If CBool(jyoutai_OutLine(5)) = True Then GoTo skip_Moji
@@ -273,7 +271,7 @@ Partial Public Class Form3
                             Else
                                 If strMoji(0, i) <> "　" Then
                                     If CBool(jyoutai_OutLine(6)) = True Then GoTo skip_Shadow
-                                    g.DrawEllipse(BMRDstr_outline, CInt(strMoji(1, i)) - CInt(Val(strMoji(4, i))), CInt(strMoji(2, i)) - CInt(strMoji(4, i)) - CInt(CDbl(jyoutai_OutLine(3)) * 0.17), CInt(CDbl(jyoutai_OutLine(2)) * 1.34 - 4), CInt(CDbl(jyoutai_OutLine(3)) * 1.34))
+                                    g.DrawEllipse(waku_Outline, CInt(strMoji(1, i)) - CInt(Val(strMoji(4, i))), CInt(strMoji(2, i)) - CInt(strMoji(4, i)) - CInt(CDbl(jyoutai_OutLine(3)) * 0.17), CInt(CDbl(jyoutai_OutLine(2)) * 1.34 - 4), CInt(CDbl(jyoutai_OutLine(3)) * 1.34))
                                     If CBool(jyoutai_OutLine(5)) = True Then GoTo skip_Moji
                                 End If
 
@@ -308,15 +306,15 @@ skip_Shadow:
                         Text_Color_Outline = New Pen(Color.Gold, 2)
                         Text_Color_Outline2 = New Pen(Color.White, 2)
 
-                        BMRDstr_outlinex = New Pen(Color.FromArgb(CInt(sideA(0)), CInt(sideA(1)), CInt(sideA(2)), CInt(sideA(3))), CInt(st_jyoutai(0)))
+                        fuchi_Outline = New Pen(Color.FromArgb(CInt(sideA(0)), CInt(sideA(1)), CInt(sideA(2)), CInt(sideA(3))), CInt(st_jyoutai(0)))
                         Onaga_Outline2 = New Pen(Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), CInt(CDbl(st_jyoutai(0)) * 2))
                         ' The shadow is translucent (alpha 120) black, or white when sideA(5) is
                         ' set.
-                        Text_Brush_Shadow = New SolidBrush(Color.FromArgb(CInt(120), 0, 0, 0))
+                        Text_Brush_Shadow = New SolidBrush(Color.FromArgb(120, 0, 0, 0))
 
                         If CBool(sideA(5)) = True Then
                             Text_Brush_Shadow.Dispose()
-                            Text_Brush_Shadow = New SolidBrush(Color.FromArgb(CInt(120), 255, 255, 255))
+                            Text_Brush_Shadow = New SolidBrush(Color.FromArgb(120, 255, 255, 255))
                         End If
 
                         ' GDI+ prepends these by default, so points are stretched first, then
@@ -343,7 +341,7 @@ skip_Shadow:
                         End If
 
                         ' Of the two path outlines, the wide Onaga pen is drawn first so
-                        ' Heafie_Outline stays visible on top. Otherwise the hatch text is drawn
+                        ' hatch_Outline stays visible on top. Otherwise the hatch text is drawn
                         ' offset OX pixels up-left as a shadow.
                         If CBool(moji_style1(0)) = True Then
                             If CBool(Shadow(2)) = True Then
@@ -351,10 +349,10 @@ skip_Shadow:
                                     g.DrawPath(Onaga_Outline, myGpath)
                                 End If
 
-                                g.DrawPath(Heafie_Outline, myGpath)
+                                g.DrawPath(hatch_Outline, myGpath)
 
                             Else
-                                g.DrawString(strMoji(0, i), myFont, MyHaatie, -CInt(strMoji(4, i)) - OX, -CInt(strMoji(4, i)) - OX)
+                                g.DrawString(strMoji(0, i), myFont, myHatch, -CInt(strMoji(4, i)) - OX, -CInt(strMoji(4, i)) - OX)
                             End If
                         End If
 
@@ -370,7 +368,7 @@ skip_Shadow:
                             Dim and_color1, and_color2, and_color3, j As Short
                             and_color1 = CShort(font_Koutai(1)) : and_color2 = CShort(font_Koutai(2)) : and_color3 = CShort(font_Koutai(3))
                             Dim sa_Shadow3 As Short = CShort(30 - Val(jyoutai0(3)))
-                            Dim andSum As Short = CShort(and_color1 + and_color2 + and_color3)
+                            Dim andSum As Short = and_color1 + and_color2 + and_color3
                             Dim saAt2 As Short = 30
                             If andSum > 200 Then saAt2 = 150
 
@@ -379,15 +377,15 @@ skip_Shadow:
                                 ' Base 200, jyoutai0(3)=10, sum over 200: sa_Shadow3=20,
                                 ' saAt2=150, j=1 gives 70, j=3 gives 110, so layers brighten
                                 ' toward the top.
-                                and_color1 = CShort(CDbl(font_Koutai(1)) - saAt2 + CShort(sa_Shadow3 * j))
+                                and_color1 = CShort(CDbl(font_Koutai(1)) - saAt2 + sa_Shadow3 * j)
                                 If and_color1 < 0 Then and_color1 = 0
                                 If and_color1 > 255 Then and_color1 = 255
 
-                                and_color2 = CShort(CDbl(font_Koutai(2)) - saAt2 + CShort(sa_Shadow3 * j))
+                                and_color2 = CShort(CDbl(font_Koutai(2)) - saAt2 + sa_Shadow3 * j)
                                 If and_color2 < 0 Then and_color2 = 0
                                 If and_color2 > 255 Then and_color2 = 255
 
-                                and_color3 = CShort(CDbl(font_Koutai(3)) - saAt2 + CShort(sa_Shadow3 * j))
+                                and_color3 = CShort(CDbl(font_Koutai(3)) - saAt2 + sa_Shadow3 * j)
                                 If and_color3 < 0 Then and_color3 = 0
                                 If and_color3 > 255 Then and_color3 = 255
 
@@ -411,7 +409,7 @@ skip_Shadow:
                             Dim and_color1, and_color2, and_color3, j As Short
                             and_color1 = CShort(font_Koutai(1)) : and_color2 = CShort(font_Koutai(2)) : and_color3 = CShort(font_Koutai(3))
                             Dim sa_Shadow3 As Short = CShort(Val(jyoutai0(3)) - 3)
-                            Dim andSum As Short = CShort(and_color1 + and_color2 + and_color3)
+                            Dim andSum As Short = and_color1 + and_color2 + and_color3
                             Dim saAt2 As Short = 30
                             If andSum < 200 Then saAt2 = 150
                             Dim bai_asu As Short = CInt(Moji_jyoutai(0))
@@ -426,20 +424,20 @@ skip_Shadow:
                                 and_color1 = CShort(CDbl(font_Koutai(1)) + saAt2)
                                 and_color2 = CShort(CDbl(font_Koutai(2)) + saAt2)
                                 and_color3 = CShort(CDbl(font_Koutai(3)) + saAt2)
-                                and_color1 = CShort(and_color1 - (CShort(sa_Shadow3 * j)))
+                                and_color1 = and_color1 - (sa_Shadow3 * j)
                                 If and_color1 < 0 Then and_color1 = 0
                                 If and_color1 > 255 Then and_color1 = 255
 
-                                and_color2 = CShort(and_color2 - (CShort(sa_Shadow3 * j)))
+                                and_color2 = and_color2 - (sa_Shadow3 * j)
                                 If and_color2 < 0 Then and_color2 = 0
                                 If and_color2 > 255 Then and_color2 = 255
 
-                                and_color3 = CShort(and_color3 - (CShort(sa_Shadow3 * j)))
+                                and_color3 = and_color3 - (sa_Shadow3 * j)
                                 If and_color3 < 0 Then and_color3 = 0
                                 If and_color3 > 255 Then and_color3 = 255
 
                                 textBrush5.Dispose()
-                                textBrush5 = New Pen(Color.FromArgb(255, and_color1, and_color2, and_color3), bai_asu + CShort(j))
+                                textBrush5 = New Pen(Color.FromArgb(255, and_color1, and_color2, and_color3), bai_asu + j)
                                 g.DrawPath(textBrush5, myGpath)
                             Next j
                             textBrush5.Dispose()
@@ -448,12 +446,12 @@ skip_Shadow:
 
                         If CBool(st_Joutai(0)) = True Then
                             If CBool(st_Joutai(4)) = True Then
-                                Ohsaifise = 1.5
-                                rprop_ahu = 1.3
+                                yoko_Bairitu = 1.5
+                                tate_Bairitu = 1.3
                                 RateKanbairitu = CSng(Val(st_Joutai(3)) / 10)
                                 ' The gradient box is 1.5 x size wide and 1.3 x size high at the
                                 ' path origin. Size 40 gives 60x52.
-                                kagamiRect = New Rectangle(-CInt(strMoji(4, i)), -CInt(strMoji(4, i)), CInt(Val(strMoji(4, i)) * Ohsaifise), CInt(Val(strMoji(4, i)) * rprop_ahu))
+                                kagamiRect = New Rectangle(-CInt(strMoji(4, i)), -CInt(strMoji(4, i)), CInt(Val(strMoji(4, i)) * yoko_Bairitu), CInt(Val(strMoji(4, i)) * tate_Bairitu))
                                 Dim lgBrush3 As New LinearGradientBrush(kagamiRect, Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), LinearGradientMode.Vertical)
                                 If st_Joutai(1) = "縦" Then
                                     lgBrush3.Dispose()
@@ -470,7 +468,7 @@ skip_Shadow:
                                     ' ColorBlend positions must rise from 0 to 1, so st_Joutai(3)
                                     ' must stay within 0..10. A value of 5 puts the Label97 color
                                     ' at the middle, 0.5. Both end colors are the text color.
-                                    ccb.Positions = New Single() {0.0F, CSng(RateKanbairitu) + 0, 1.0F}
+                                    ccb.Positions = New Single() {0.0F, RateKanbairitu + 0, 1.0F}
                                     lgBrush3.InterpolationColors = ccb
                                 End If
 
@@ -480,7 +478,7 @@ skip_Shadow:
 
 
                                 If CBool(jyoutai0(0)) = True Then
-                                    g.DrawPath(BMRDstr_outlinex, myGpath)
+                                    g.DrawPath(fuchi_Outline, myGpath)
                                 End If
 
                                 g.FillPath(lgBrush3, myGpath)
@@ -496,7 +494,7 @@ skip_Shadow:
 
 
                                 If CBool(jyoutai0(0)) = True Then
-                                    g.DrawPath(BMRDstr_outlinex, myGpath)
+                                    g.DrawPath(fuchi_Outline, myGpath)
                                 End If
 
                                 g.FillPath(Text_Brush, myGpath)
@@ -528,7 +526,7 @@ skip_Shadow:
 
 
                             If CBool(jyoutai0(0)) = True Then
-                                g.DrawPath(BMRDstr_outlinex, myGpath)
+                                g.DrawPath(fuchi_Outline, myGpath)
                             End If
 
                             g.FillPath(Text_Brush, myGpath)
@@ -544,7 +542,7 @@ skip_Shadow:
                         ' Objects created from the frame step onward are freed here. Those made
                         ' for every item are freed after skip_Moji, which the frame-only jump also
                         ' reaches.
-                        BMRDstr_outlinex.Dispose()
+                        fuchi_Outline.Dispose()
                         Text_Color_Outline.Dispose()
                         Text_Color_Outline2.Dispose()
                         Text_Brush_Shadow.Dispose()
@@ -557,10 +555,10 @@ skip_Moji:
                     myFont.Dispose()
                     Text_Brush.Dispose()
                     Text_Brush_white.Dispose()
-                    MyHaatie.Dispose()
-                    Heafie_Outline.Dispose()
+                    myHatch.Dispose()
+                    hatch_Outline.Dispose()
                     Onaga_Outline.Dispose()
-                    BMRDstr_outline.Dispose()
+                    waku_Outline.Dispose()
                 End If
             Next i
 
@@ -587,7 +585,7 @@ icon_Ue:
                             ko_Icon.MakeTransparent(Color.White)
                         End If
 
-                        If CStr(strIcon(11, i)) = "True" Then
+                        If strIcon(11, i) = "True" Then
                             ' A negative width from x mirrors the icon into x-w..x, the same span
                             ' as the mirrored lower icons.
                             g.DrawImage(Me.Rotate(ko_Icon, CInt(strIcon(10, i)), Color.White), CInt(strIcon(1, i)), CInt(strIcon(2, i)), -CInt(strIcon(8, i)), CInt(strIcon(9, i)))
