@@ -15,12 +15,9 @@ Partial Public Class Form3
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, _
                        ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
-        Dim xx, yy As Integer
+        Dim xx, kaiten_x As Integer
         Dim p As Point
         Dim xy As Point
-        Dim SR_Color As Color
-        Dim PP_Ichi As Point
-        Dim K_ichi As Point
 
         If _stopFl Then
             ' While stopped, the stored position stays frozen (see the exit below), so this clears
@@ -40,13 +37,13 @@ Partial Public Class Form3
             If strIcon(11, Icon_Hen_No) = "True" Then
                 xx = CInt(strIcon(1, Icon_Hen_No)) - CInt(strIcon(8, Icon_Hen_No))
             End If
-            ' yy is the left edge of a 210 px band centred on the image; x 100 and width 50 give
+            ' kaiten_x is the left edge of a 210 px band centred on the image; x 100 and width 50 give
             ' 20, so the band spans 20 to 230 and sits 40 px above the top.
-            yy = xx - CInt((210 - CInt(Val(strIcon(8, Icon_Hen_No)))) / 2)
+            kaiten_x = xx - CInt((210 - CInt(Val(strIcon(8, Icon_Hen_No)))) / 2)
             ' Once the rotate band is hit, the rotate cursor sticks for the whole drag, wherever
             ' the pointer goes.
             If (_KaFL AndAlso p_Drag) OrElse _
-                    ((yy < p1_Ichix AndAlso yy + 210 > p1_Ichix) AndAlso _
+                    ((kaiten_x < p1_Ichix AndAlso kaiten_x + 210 > p1_Ichix) AndAlso _
                     (CInt(strIcon(2, Icon_Hen_No)) - 40 < p1_IchiY AndAlso CInt(strIcon(2, Icon_Hen_No)) > p1_IchiY) _
                     AndAlso strIcon(5, Icon_Hen_No) = "0") Then
                 _KaFL = True
@@ -152,8 +149,7 @@ L_3:
             ' A pending warp moves the pointer to _x,_y in screen coordinates once and skips this
             ' event's update.
             If migiFL Then
-                K_ichi = New Point(_x, _y)
-                Cursor.Position = K_ichi
+                Cursor.Position = New Point(_x, _y)
                 migiFL = False
                 Exit Sub
             End If

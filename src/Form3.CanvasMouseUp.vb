@@ -38,8 +38,8 @@ Partial Public Class Form3
             RadioButton66.BackColor = Color.FromArgb(CInt(pickColor.R), CInt(pickColor.G), CInt(pickColor.B)) '文字色
             Dim MaxRGB As Integer
             Dim MinRGB As Integer
-            Dim SumRGB As INTEGER
-            Dim cmy_R As INTEGER
+            Dim SumRGB As Integer
+            Dim cmy_R As Integer
             Dim cmy_G As Integer
             Dim cmy_B As Integer
             ' Complementary colour: max + min minus each channel. Each result stays between min
@@ -55,7 +55,7 @@ Partial Public Class Form3
             cmy_R = SumRGB - pickColor.R
             cmy_G = SumRGB - pickColor.G
             cmy_B = SumRGB - pickColor.B
-            RadioButton67.BackColor = Color.FromArgb(CInt(cmy_R), CInt(cmy_G), CInt(cmy_B)) '補色
+            RadioButton67.BackColor = Color.FromArgb(cmy_R, cmy_G, cmy_B) '補色
             ' Inverse colour: (200, 100, 50) becomes (55, 155, 205).
             RadioButton68.BackColor = Color.FromArgb(255 - CInt(pickColor.R), 255 - CInt(pickColor.G), 255 - CInt(pickColor.B))
 
@@ -173,7 +173,6 @@ Partial Public Class Form3
                                     'ポップアップ表示位置の変更
                                     Dim x As Integer
                                     Dim y As Integer
-                                    Dim S_x As Integer = Panel1.HorizontalScroll.Value
                                     Dim S_y As Integer = Panel1.VerticalScroll.Value
                                     Icon_Henido_x = 0
                                     Icon_Henido_y = 0
@@ -523,7 +522,6 @@ Icon_sentaku_end:
 
                                     ' Example: NumericUpDown30 at 50 and size 44 give 22.
                                     Dim i_MojiWidth As Short = CShort(CDbl(NumericUpDown30.Value / 50) * (Val(ComboBox3.Text) / 44) * 22)
-                                    Dim M_goukei As Short = 0 '繰り返し表示で文字をつなげる
                                     ' colorstopFl is True only while the loop runs.
                                     colorstopFl = True
                                     Dim iColor As Short = 1 '赤に
@@ -694,25 +692,25 @@ Icon_sentaku_end:
                                         If RadioButton17.Checked = True OrElse RadioButton18.Checked = True Then  '円 '文字幅の半分
                                             Dim r As Single = CSng(NumericUpDown12.Value / 10) * _M
                                             Dim i_Chiten_agle As Short = 0
-                                            Dim i_moji_Width As Short
+                                            Dim i_moji_Suu As Short
                                             If ComboBox1.Text = "全円" Then
-                                                i_moji_Width = CShort((Math.Floor(UBound(mojisize_get, 2) / 2)) + 1)
+                                                i_moji_Suu = CShort((Math.Floor(UBound(mojisize_get, 2) / 2)) + 1)
                                             Else
-                                                i_moji_Width = UBound(mojisize_get, 2)
-                                                If i_moji_Width = 0 Then
-                                                    i_moji_Width = 1
+                                                i_moji_Suu = UBound(mojisize_get, 2)
+                                                If i_moji_Suu = 0 Then
+                                                    i_moji_Suu = 1
                                                 End If
                                             End If
                                             If j > 0 Then
-                                                i_Chiten_agle = CShort(180 / i_moji_Width * j)
+                                                i_Chiten_agle = CShort(180 / i_moji_Suu * j)
                                             End If
-                                            Dim theta As Double = CDbl(i_Chiten_agle * Math.PI) / 180
+                                            Dim theta As Double = (i_Chiten_agle * Math.PI) / 180
                                             If j = 0 Then
                                             Else
                                                 If CInt(i_ComboBox3 - i_RB17) < 10 Then
                                                     i_ComboBox3 = 10
                                                 Else
-                                                    i_ComboBox3 = CShort(i_ComboBox3 - i_RB17)
+                                                    i_ComboBox3 = i_ComboBox3 - i_RB17
                                                 End If
                                             End If
                                             ComboBox3.Text = CInt(i_ComboBox3)
@@ -739,7 +737,7 @@ Icon_sentaku_end:
                                                     If RadioButton17.Checked = True Then '上に盛り上がる
                                                         If ComboBox1.Text = "円弧" Then
                                                             p1_Ichix = CLng(i_p1_Ichix + CInt(Val(mojisize_get(3, j - 1)) * 1.34) - ((i_writeM / i_ComboBox3) * i_RB17 * j) + CInt(Label22.Text) * j)
-                                                            p1_IchiY = CLng(i_p1_IchiY - R1 * Math.Sin(theta) * CSng(r) + CInt(mojisize_get(3, j - 1)) * Math.Sin(dr1))
+                                                            p1_IchiY = CLng(i_p1_IchiY - R1 * Math.Sin(theta) * r + CInt(mojisize_get(3, j - 1)) * Math.Sin(dr1))
                                                         Else
                                                             p1_Ichix = CLng(i_p1_Ichix + R1 - R1 * Math.Cos(theta))
                                                             p1_IchiY = CLng(i_p1_IchiY - R1 * Math.Sin(theta))
@@ -747,7 +745,7 @@ Icon_sentaku_end:
                                                     Else
                                                         If ComboBox1.Text = "円弧" Then
                                                             p1_Ichix = CLng(i_p1_Ichix + CInt(Val(mojisize_get(3, j - 1)) * 1.34) - ((i_writeM / i_ComboBox3) * i_RB17 * j) + CInt(Label22.Text) * j)
-                                                            p1_IchiY = CLng(i_p1_IchiY + R1 * Math.Sin(theta) * CSng(r) + CInt(mojisize_get(3, j - 1)) * Math.Sin(dr1))
+                                                            p1_IchiY = CLng(i_p1_IchiY + R1 * Math.Sin(theta) * r + CInt(mojisize_get(3, j - 1)) * Math.Sin(dr1))
                                                         Else
                                                             p1_Ichix = CLng(i_p1_Ichix + R1 - R1 * Math.Cos(theta))
                                                             p1_IchiY = CLng(i_p1_IchiY + R1 * Math.Sin(theta))
@@ -763,7 +761,7 @@ Icon_sentaku_end:
                                                     If RadioButton17.Checked = True Then '上に盛り上がる
                                                         If ComboBox1.Text = "円弧" Then
                                                             p1_Ichix = CLng(i_p1_Ichix + CInt(mojisize_get(3, j - 1)) - ((i_writeM / i_ComboBox3) * i_RB17 * j) + CInt(Label22.Text) * j)
-                                                            p1_IchiY = CLng(i_p1_IchiY - R1 * Math.Sin(theta) * CSng(r) + CInt(mojisize_get(3, j - 1)) * Math.Sin(dr1) - ((i_writeM / i_ComboBox3) * i_RB17 * j))
+                                                            p1_IchiY = CLng(i_p1_IchiY - R1 * Math.Sin(theta) * r + CInt(mojisize_get(3, j - 1)) * Math.Sin(dr1) - ((i_writeM / i_ComboBox3) * i_RB17 * j))
                                                         Else
                                                             p1_Ichix = CLng(i_p1_Ichix + R1 - R1 * Math.Cos(theta))
                                                             p1_IchiY = CLng(i_p1_IchiY - R1 * Math.Sin(theta))
@@ -772,7 +770,7 @@ Icon_sentaku_end:
                                                         '下に下がる
                                                         If ComboBox1.Text = "円弧" Then
                                                             p1_Ichix = CLng(i_p1_Ichix + CInt(mojisize_get(3, j - 1)) - ((i_writeM / i_ComboBox3) * i_RB17 * j) + CInt(Label22.Text) * j)
-                                                            p1_IchiY = CLng(i_p1_IchiY + R1 * Math.Sin(theta) * CSng(r) + CInt(mojisize_get(3, j - 1)) * Math.Sin(dr1) + ((i_writeM / i_ComboBox3) * i_RB17 * j))
+                                                            p1_IchiY = CLng(i_p1_IchiY + R1 * Math.Sin(theta) * r + CInt(mojisize_get(3, j - 1)) * Math.Sin(dr1) + ((i_writeM / i_ComboBox3) * i_RB17 * j))
                                                         Else
                                                             p1_Ichix = CLng(i_p1_Ichix + R1 - R1 * Math.Cos(theta))
                                                             p1_IchiY = CLng(i_p1_IchiY + R1 * Math.Sin(theta))
@@ -823,7 +821,7 @@ Icon_sentaku_end:
                                                             r = CInt(NumericUpDown9.Value * 5)
                                                             If j < (Star_count / 2) + 1 Then
                                                                 p1_Ichix = CLng(p1_Ichix + CInt(mojisize_get(0, j - 1)) * (i_ComboBox3 / i_writeM) + CInt(Label22.Text)) '前半 '4/18変更（１行目にも適用の為)
-                                                                p1_IchiY = CInt(i_p1_IchiY)
+                                                                p1_IchiY = i_p1_IchiY
                                                                 If i_writeM - (r * Math.Sin(dr1)) > 4 Then
                                                                     i_ComboBox3 = CShort(i_writeM - (r * Math.Sin(dr1)))
                                                                 End If
@@ -833,7 +831,7 @@ Icon_sentaku_end:
                                                                     i_ComboBox3 = CShort(i_writeM - (r * Math.Sin(dr1)))
                                                                 End If
                                                                 p1_Ichix = CLng(p1_Ichix + CInt(mojisize_get(0, j - 1)) * (i_ComboBox3 / i_writeM) + CInt(Label22.Text)) '前半 '4/18変更（１行目にも適用の為)
-                                                                p1_IchiY = CInt(i_p1_IchiY)
+                                                                p1_IchiY = i_p1_IchiY
 
                                                                 If CheckBox60.Checked = True Then p1_IchiY = CLng(i_p1_IchiY - (CInt(mojisize_get(0, j)) * (1 - (i_ComboBox3 / i_writeM))))
                                                             End If
@@ -857,7 +855,7 @@ Icon_sentaku_end:
                                                     If CInt(i_ComboBox3 - i_RB3) < 10 Then
                                                         i_ComboBox3 = 10
                                                     Else
-                                                        i_ComboBox3 = CShort((i_ComboBox3 - i_RB3))
+                                                        i_ComboBox3 = i_ComboBox3 - i_RB3
                                                     End If
                                                 End If
                                                 ComboBox3.Text = CInt(i_ComboBox3)
@@ -874,10 +872,10 @@ Icon_sentaku_end:
                                             ' CheckBox24 runs horizontal text right to left.
                                             If CheckBox17.Checked = False AndAlso j > 0 Then
                                                 Dim d_theta1 As Double = -NumericUpDown24.Value
-                                                Dim theta1 As Double = CDbl(d_theta1 * Math.PI) / 180
+                                                Dim theta1 As Double = (d_theta1 * Math.PI) / 180
 
                                                 If CheckBox22.Checked = True Then
-                                                    p1_IchiY = CInt(p1_IchiY + CInt(Val(mojisize_get(1, j)) * _M * CSng(i_ComboBox3 / (CShort(i_writeM - i_RB3)))) - (i_RB3 * j) + CInt(Label22.Text))
+                                                    p1_IchiY = CInt(p1_IchiY + CInt(Val(mojisize_get(1, j)) * _M * CSng(i_ComboBox3 / (i_writeM - i_RB3))) - (i_RB3 * j) + CInt(Label22.Text))
                                                     p1_Ichix = CLng(i_p1_Ichix + (CInt(Val(mojisize_get(3, j - 1)))) * Math.Tan(theta1) + CInt(Label22.Text) * Math.Tan(theta1) * j)
                                                 Else
                                                     If CheckBox24.Checked = True Then

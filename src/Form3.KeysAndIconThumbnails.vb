@@ -105,7 +105,7 @@ Partial Public Class Form3
         Next
 
         cnt = 0
-        Dim n_count As Integer
+        Dim p2_key As Integer
         For h = 1 To N
             For j = 0 To Ishi.Length - 1
                 ' The test runs before writing, so index CInt(360 / step) * 2 is still filled and
@@ -175,13 +175,13 @@ L1111:
         Else
             Exit Sub
         End If
-        Dim key As Boolean
+        Dim irekaeFL As Boolean
 
         Dim lastPos As Integer
         Dim count As Integer
-        key = False
+        irekaeFL = False
         Do
-            key = False
+            irekaeFL = False
 
             count = count + 1
 
@@ -191,14 +191,14 @@ L1111:
             ' eleventh pass.
             For p2 = 0 To UBound(mojisize_get, 2)
                 lastPos = p2
-                n_count = Val(mojisize_get(4, p2))
+                p2_key = Val(mojisize_get(4, p2))
                 For nn = p2 + 1 To UBound(mojisize_get, 2)
-                    If n_count < Val(mojisize_get(4, nn)) Then
+                    If p2_key < Val(mojisize_get(4, nn)) Then
                         lastPos = nn
                     End If
                 Next
                 If p2 <> lastPos Then
-                    key = True
+                    irekaeFL = True
                     bufa1 = mojisize_get(0, p2)
                     bufa2 = mojisize_get(1, p2)
                     bufa3 = mojisize_get(2, p2)
@@ -223,7 +223,7 @@ L1111:
                 End If
             Next
 
-        Loop While key = True And count <= 10
+        Loop While irekaeFL = True And count <= 10
         ' The swaps moved each character's old running total with it, so row 3 is rebuilt for the
         ' new order.
         For p2 = 0 To UBound(mojisize_get, 2)
@@ -291,7 +291,7 @@ L1111:
     Private Sub PictureBox2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox2.Paint
         If sumX < 999 AndAlso CheckBox20.Checked = False Then
 
-            e.Graphics.DrawRectangle(Pens.Red, sumX * 50, 1, 50, 60)
+            e.Graphics.DrawRectangle(Pens.Red, sumX * KAKUDAI, 1, KAKUDAI, 60)
             PictureBox1.Invalidate()
 
         End If
@@ -313,7 +313,6 @@ L1111:
             Dim myImg As Bitmap
             Dim h, w, bufa As Integer
             Dim p As Integer
-            Dim t As Short
 
             If shshinFL = True Then
                 myPath = d_Path
@@ -325,7 +324,6 @@ L1111:
 
             bufa = 0
             mySamunaile = Nothing
-            t = 1
             ProgressBar1.Value = 5
             For Each retFileName In System.IO.Directory.GetFiles(myPath)
 
