@@ -52,7 +52,7 @@ Partial Public Class Form3
 
             ' With several rows selected, the last one wins. With none, w2 and h2 stay 0 and the
             ' check below stops. A size cell that isn't a number makes CInt throw.
-            For i = 0 To CInt(ListView2.SelectedItems.Count - 1)
+            For i = 0 To ListView2.SelectedItems.Count - 1
                 menu = ListView2.SelectedItems(i).SubItems(0).Text
                 w2 = CInt(ListView2.SelectedItems(i).SubItems(1).Text)
                 h2 = CInt(ListView2.SelectedItems(i).SubItems(2).Text)
@@ -475,10 +475,8 @@ Partial Public Class Form3
     Private Sub s_preview(ByVal PS As Short, ByVal repre As Boolean)
 
         '全体表示
-        Dim wid As Integer = Me.Height      '画面サイズ
-        ' hei holds Me.Width and wid holds Me.Height, so the Left set below counts in from the
-        ' form's right edge.
-        Dim hei As Integer = Me.Width
+        ' formW holds Me.Width, so the Left set below counts in from the form's right edge.
+        Dim formW As Integer = Me.Width      '画面サイズ
 
         Dim bmp As Bitmap
         Dim g As Graphics = Nothing
@@ -504,7 +502,7 @@ Partial Public Class Form3
         ' Panel17, so a frame the user dragged stays where it is.
         If repre = False Then
             Panel17.Top = 160
-            Panel17.Left = hei - SS_W - 30  '全体表示時、右寄せ
+            Panel17.Left = formW - SS_W - 30  '全体表示時、右寄せ
             Panel17.Width = SS_W
             Panel17.Height = SS_H
             Panel17.Visible = True
@@ -592,7 +590,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
-        Dim siとじ As Short
+        Dim selRow As Short
         Dim sel As Integer
         Dim i As Short
 
@@ -609,14 +607,14 @@ Partial Public Class Form3
             Label86.Text = ListView1.SelectedItems(i).Text
             sel = ListView1.SelectedIndices(i)  '選択した行番号を取得
 
-            siとじ = CShort((sel).ToString())
+            selRow = CShort((sel).ToString())
 
             Exit For
         Next
 
-        ' A selection was made (a cleared one returned above), so siとじ is its row.
-        ListView1.Items(siとじ).BackColor = Color.Blue
-        ListView1.Items(siとじ).ForeColor = Color.White
+        ' A selection was made (a cleared one returned above), so selRow is its row.
+        ListView1.Items(selRow).BackColor = Color.Blue
+        ListView1.Items(selRow).ForeColor = Color.White
 
         PictureBox1.Invalidate()
     End Sub

@@ -24,8 +24,6 @@ Partial Public Class Form3
 
             Dim iTate, iYoko As Int16
             Dim nTatene, nYoko As Integer
-            Dim nRetsu As Int16
-            nRetsu = 1
 
             Dim str As String
             '読み込み
@@ -60,7 +58,7 @@ Partial Public Class Form3
             PictureBox4.Width = 155
             ' Cells are 50 px square, three per row; kosuu / 3 is floating-point division, so 7
             ' images give 50 * (2.33 + 1) = 167 px.
-            PictureBox4.Height = CInt(50 * (kosuu / 3 + 1))
+            PictureBox4.Height = CInt(KAKUDAI * (kosuu / 3 + 1))
 
             Dim g As Graphics
 
@@ -101,7 +99,7 @@ Partial Public Class Form3
                 Dim i2 As Int16 = W1 Mod 3
                 Dim i1 As Int16 = W1 \ 3
 
-                g.DrawImage(bmp1, 50 * i2 + 5 + iYoko, 50 * i1 + 5 + iTate, nYoko, nTatene)
+                g.DrawImage(bmp1, KAKUDAI * i2 + 5 + iYoko, KAKUDAI * i1 + 5 + iTate, nYoko, nTatene)
                 bmp1.Dispose()
             Next
 
@@ -129,7 +127,7 @@ Partial Public Class Form3
     Private Sub PictureBox4_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox4.MouseUp
 
         If CheckBox2.Checked = True Then
-            Dim X As Integer = 0
+            Dim idx As Integer = 0
             Dim b As Boolean
 
             CheckBox33.Checked = False
@@ -138,17 +136,17 @@ Partial Public Class Form3
             ' Inverse of the thumbnail layout: a release at (60, 110) gives column 1 and row 2,
             ' index 1 + 2 * 3 = 7. The \ operator truncates toward zero, so the 5 px margin at the
             ' left or top still maps to column or row 0.
-            X = (p4_Ichix - 5) \ 50 + ((p4_Ichiy - 5) \ 50) * 3
+            idx = (p4_Ichix - 5) \ KAKUDAI + ((p4_Ichiy - 5) \ KAKUDAI) * 3
 
             ' Empty cells after the last thumbnail, or past the 200 drawn, give an index with no
             ' thumbnail, which clears the selection.
-            If X > UBound(hikeiSam, 2) OrElse X < 0 OrElse X >= 200 Then
+            If idx > UBound(hikeiSam, 2) OrElse idx < 0 OrElse idx >= 200 Then
                 resouse_sentaku = ""
                 icon_onFL = False
                 Exit Sub
             End If
 
-            resouse_sentaku = hikeiSam(0, X)
+            resouse_sentaku = hikeiSam(0, idx)
             ' The file may have been removed since the list was built, so it is checked before
             ' being selected.
             b = System.IO.File.Exists(resouse_sentaku)
@@ -202,12 +200,12 @@ Partial Public Class Form3
 
                 End If
 
-                Dim a As System.IO.FileInfo = New System.IO.FileInfo(S_fileName)
+                Dim fInfo As System.IO.FileInfo = New System.IO.FileInfo(S_fileName)
 
                 ' Size over 400 KB only warns; the import continues. A 500 KB file reports 500
                 ' (KB).
-                If a.Length / 1024 > 400 Then
-                    System.Windows.Forms.MessageBox.Show("ファイルの容量が大きいです。【容量】 " & CStr(CInt(a.Length / 1024)) & "(KB)" & vbNewLine & "　ファイル容量は出来るだけ小さくしてください。")
+                If fInfo.Length / 1024 > 400 Then
+                    System.Windows.Forms.MessageBox.Show("ファイルの容量が大きいです。【容量】 " & CStr(CInt(fInfo.Length / 1024)) & "(KB)" & vbNewLine & "　ファイル容量は出来るだけ小さくしてください。")
                 End If
 
                 My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, Form1.myPath & "\zukei\" & OpenFileDialog1.SafeFileName, True)
@@ -347,7 +345,7 @@ Partial Public Class Form3
                 For iC1 = 0 To UBound(strMoji, 2)
                     ' Linked entries are those whose field 7 equals moji_Hen_setNO, excluding the
                     ' one being edited.
-                    If CStr(strMoji(7, iC1)) = moji_Hen_setNO AndAlso iC1 <> moji_Hen_No Then
+                    If strMoji(7, iC1) = moji_Hen_setNO AndAlso iC1 <> moji_Hen_No Then
                         Dim strTexts() As String = strMoji(14, iC1).Split(CChar("/"))
                         If Val(strTexts(1)) + 0.2 <= 5 Then
                             strMoji(14, iC1) = strTexts(0) & "/" & CStr(Val(strTexts(1)) + 0.2)
@@ -383,7 +381,7 @@ Partial Public Class Form3
             If CheckBox37.Checked = True Then
 
                 For iC1 = 0 To UBound(strMoji, 2)
-                    If CStr(strMoji(7, iC1)) = moji_Hen_setNO AndAlso iC1 <> moji_Hen_No Then
+                    If strMoji(7, iC1) = moji_Hen_setNO AndAlso iC1 <> moji_Hen_No Then
                         Dim strTexts() As String = strMoji(14, iC1).Split(CChar("/"))
                         If Val(strTexts(1)) - 0.2 >= 0.2 Then
                             strMoji(14, iC1) = strTexts(0) & "/" & CStr(Val(strTexts(1)) - 0.2)
@@ -606,9 +604,9 @@ Partial Public Class Form3
 
         ' Case 18 and any value above 17 leave R, g and B at their default 0, giving black.
         If _N >= 6 Then
-            color_R2 = CType(R, Int16)
-            color_G2 = CType(g, Int16)
-            color_B2 = CType(B, Int16)
+            color_R2 = R
+            color_G2 = g
+            color_B2 = B
         End If
 
         Label21.BackColor = Color.FromArgb(255, color_R2, color_G2, color_B2)
@@ -670,9 +668,9 @@ Partial Public Class Form3
         End Select
 
         If _N >= 6 Then
-            color_R1 = CType(R, Int16)
-            color_G1 = CType(g, Int16)
-            color_B1 = CType(B, Int16)
+            color_R1 = R
+            color_G1 = g
+            color_B1 = B
         End If
 
         Label16.BackColor = Color.FromArgb(255, color_R1, color_G1, color_B1)
