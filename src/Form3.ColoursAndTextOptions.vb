@@ -476,8 +476,6 @@ Partial Public Class Form3
         CheckBox5.Checked = False
     End Sub
     Private Sub CheckBox5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
-        Dim PX As Integer
-        Dim PY As Integer
 
         ' Unchecking here runs this handler again and goes into the Else branch.
         If Moji_hennshu_FL = True Then
@@ -493,9 +491,6 @@ Partial Public Class Form3
             CheckBox5.BackColor = Color.HotPink : CheckBox5.Text = "文章ｾｯﾄOn"
             CheckBox29.Checked = False : CheckBox9.Checked = False
             s_bunset()
-
-            PX = Panel1.HorizontalScroll.Value
-            PY = Panel1.VerticalScroll.Value
 
             ' The start point is placed inside the visible part of the scrolled panel: 200 px in
             ' from the left, and vertically at half the picture height, capped at 350 px for

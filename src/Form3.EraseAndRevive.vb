@@ -83,7 +83,7 @@ Partial Public Class Form3
     End Sub
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         back_Cange_FL = True
-        Dim i, ii As Int32
+        Dim i As Int32
         If strMoji(5, UBound(strMoji, 2)) = "0" Then
             strMoji(5, UBound(strMoji, 2)) = "2"
             intKeshi_moji = intKeshi_moji + 1
@@ -100,7 +100,6 @@ Partial Public Class Form3
             RichTextBox1.Select(0, Label10.Text)
             RichTextBox1.SelectionBackColor = Color.HotPink
         Else
-            ii = 0
             For i = UBound(strMoji, 2) To 0 Step -1
                 If strMoji(5, i) = "0" Then
                     strMoji(5, i) = "2"

@@ -7,9 +7,9 @@ Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
     Private Sub Button49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button49.Click
-        Dim moji_Hen_head As String()
-        Dim moji_Hen_shoruisaki As String()
-        Dim moji_Hen_seiji As String()
+        Dim kage_Data As String()
+        Dim set_kage_Data As String()
+        Dim fuchi_Data As String()
         ' Edits are not applied while a drag is in progress.
         If p_Drag = True Then Exit Sub
 
@@ -34,26 +34,26 @@ Partial Public Class Form3
 
         ' Field 10 must hold at least eight "/"-separated parts. The first four are replaced by
         ' the colour, and parts 4 to 7 are kept as they are.
-        moji_Hen_head = strMoji(10, moji_Hen_No).Split("/")
-        strMoji(10, moji_Hen_No) = Label134.BackColor.A & "/" & Label134.BackColor.R & "/" & Label134.BackColor.G & "/" & Label134.BackColor.B & "/" & moji_Hen_head(4) & "/" & moji_Hen_head(5) & "/" & moji_Hen_head(6) & "/" & moji_Hen_head(7)
+        kage_Data = strMoji(10, moji_Hen_No).Split("/")
+        strMoji(10, moji_Hen_No) = Label134.BackColor.A & "/" & Label134.BackColor.R & "/" & Label134.BackColor.G & "/" & Label134.BackColor.B & "/" & kage_Data(4) & "/" & kage_Data(5) & "/" & kage_Data(6) & "/" & kage_Data(7)
 
         If CheckBox37.Checked = True Then
             For i = 0 To UBound(strMoji, 2)
                 If strMoji(7, i) = moji_Hen_setNO Then
-                    moji_Hen_shoruisaki = strMoji(10, i).Split("/")
-                    strMoji(10, i) = Label134.BackColor.A & "/" & Label134.BackColor.R & "/" & Label134.BackColor.G & "/" & Label134.BackColor.B & "/" & moji_Hen_shoruisaki(4) & "/" & moji_Hen_shoruisaki(5) & "/" & moji_Hen_shoruisaki(6) & "/" & moji_Hen_shoruisaki(7)
+                    set_kage_Data = strMoji(10, i).Split("/")
+                    strMoji(10, i) = Label134.BackColor.A & "/" & Label134.BackColor.R & "/" & Label134.BackColor.G & "/" & Label134.BackColor.B & "/" & set_kage_Data(4) & "/" & set_kage_Data(5) & "/" & set_kage_Data(6) & "/" & set_kage_Data(7)
                 End If
             Next
         End If
         ' Field 9 must hold at least six parts. Parts 4 and 5 are kept.
-        moji_Hen_seiji = strMoji(9, moji_Hen_No).Split("/")
-        strMoji(9, moji_Hen_No) = Label159.BackColor.A & "/" & Label159.BackColor.R & "/" & Label159.BackColor.G & "/" & Label159.BackColor.B & "/" & moji_Hen_seiji(4) & "/" & moji_Hen_seiji(5)
+        fuchi_Data = strMoji(9, moji_Hen_No).Split("/")
+        strMoji(9, moji_Hen_No) = Label159.BackColor.A & "/" & Label159.BackColor.R & "/" & Label159.BackColor.G & "/" & Label159.BackColor.B & "/" & fuchi_Data(4) & "/" & fuchi_Data(5)
 
         If CheckBox37.Checked = True Then
             For i = 0 To UBound(strMoji, 2)
                 If strMoji(7, i) = moji_Hen_setNO Then
-                    moji_Hen_seiji = strMoji(9, i).Split("/")
-                    strMoji(9, i) = Label159.BackColor.A & "/" & Label159.BackColor.R & "/" & Label159.BackColor.G & "/" & Label159.BackColor.B & "/" & moji_Hen_seiji(4) & "/" & moji_Hen_seiji(5)
+                    fuchi_Data = strMoji(9, i).Split("/")
+                    strMoji(9, i) = Label159.BackColor.A & "/" & Label159.BackColor.R & "/" & Label159.BackColor.G & "/" & Label159.BackColor.B & "/" & fuchi_Data(4) & "/" & fuchi_Data(5)
                 End If
             Next
         End If

@@ -20,21 +20,21 @@ Partial Public Class Form3
     Private Sub s_Hengazou_ch()
         '選択前一枚化してお
         Dim i As Short
-        Dim dmy As Short
+        Dim sentakuSuu As Short
         Dim im1 As Bitmap
         Dim im2 As Bitmap
         Dim strHen_name As String
         Dim myFiles As String()
         '------------------------2015.06.08---------------------------
-        dmy = 0
+        sentakuSuu = 0
         ' The second dimension is scanned from 1, so index 0 never counts as a selection.
         For i = 1 To UBound(strIcon, 2)
             If strIcon(5, i) = "0" Then
-                dmy = dmy + 1
+                sentakuSuu = sentakuSuu + 1
             End If
         Next
         ' Zero or several selected entries are rejected, and the start switch is turned back off.
-        If dmy <> 1 Then
+        If sentakuSuu <> 1 Then
             MessageBox.Show("画像が正しく選択されていません。色編集する画像１枚のみとしてください")
             CheckBox41.Checked = False
             Exit Sub

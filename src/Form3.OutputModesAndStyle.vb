@@ -146,7 +146,7 @@ Partial Public Class Form3
         Dim result As DialogResult
         Dim baseName As String
 
-        Dim bm As Bitmap
+        Dim bm As Bitmap = Nothing
         Dim imgHeight As Integer
         Dim imgWidth As Integer
         Dim g As Graphics
@@ -786,7 +786,7 @@ Partial Public Class Form3
         If newiRoFL = True Then
             Exit Sub
         End If
-        Dim BackColor As Integer
+        Dim iro_No As Integer
         Dim result As DialogResult
 
         'ColorDialogの初期色を指定する
@@ -798,7 +798,7 @@ Partial Public Class Form3
         ColorDialog1.AnyColor = True
         ColorDialog1.CustomColors = New Integer() {55295}
         'ダイアログの表示
-        BackColor = CInt(Label19.Text) - 1
+        iro_No = CInt(Label19.Text) - 1
 
         result = ColorDialog1.ShowDialog()
         'キャンセルされた場合は終了
@@ -807,12 +807,12 @@ Partial Public Class Form3
         End If
 
         'オブジェクトの背景色を変更する
-        color_Data(0, BackColor) = ColorDialog1.Color.R
-        color_Data(1, BackColor) = ColorDialog1.Color.G
-        color_Data(2, BackColor) = ColorDialog1.Color.B
+        color_Data(0, iro_No) = ColorDialog1.Color.R
+        color_Data(1, iro_No) = ColorDialog1.Color.G
+        color_Data(2, iro_No) = ColorDialog1.Color.B
 
         ' Only slots 0 to 5 have a radio button to colour. Other slots change color_Data alone.
-        Select Case BackColor
+        Select Case iro_No
             Case 0
                 RadioButton1.BackColor = Color.FromArgb(CInt(ColorDialog1.Color.R), _
                 CInt(ColorDialog1.Color.G), CInt(ColorDialog1.Color.B))
@@ -832,7 +832,7 @@ Partial Public Class Form3
                 RadioButton6.BackColor = Color.FromArgb(CInt(ColorDialog1.Color.R), _
                 CInt(ColorDialog1.Color.G), CInt(ColorDialog1.Color.B))
         End Select
-        color_Change(BackColor)
+        color_Change(iro_No)
         color_ChangeFL = True
 
     End Sub

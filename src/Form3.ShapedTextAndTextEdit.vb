@@ -327,9 +327,8 @@ Partial Public Class Form3
         PictureBox1.Invalidate() '再表示
     End Sub
 
-    Private Sub bottnchang(ByVal Tab_N As Short, ByVal _N As Short)
+    Private Sub bottnchang(ByVal Tab_N As Short, ByVal Radio_N As Short)
 
-        Dim rut As Short = CType(TabControl2.SelectedIndex, Short)
         RadioButton25.Checked = False
         RadioButton21.Checked = False
         RadioButton17.Checked = False
@@ -344,8 +343,8 @@ Partial Public Class Form3
         Select Case Tab_N
             Case 1 '塗り
                 ' Changing the tab raises SelectedIndexChanged, which resets the shape buttons for
-                ' that tab, only when the index actually changes. That reset runs before the _N
-                ' button below is checked, so _N is applied last.
+                ' that tab, only when the index actually changes. That reset runs before the Radio_N
+                ' button below is checked, so Radio_N is applied last.
                 TabControl2.SelectedTab = TabPage4
             Case 2 '図形
                 TabControl2.SelectedTab = TabPage5 '図形
@@ -360,7 +359,7 @@ Partial Public Class Form3
         End Select
 
         ' A number with no case here leaves every shape button cleared by the lines above.
-        Select Case _N
+        Select Case Radio_N
             Case 21 '角度
                 RadioButton21.Checked = True
             Case 17 '上半円

@@ -56,10 +56,9 @@ Partial Public Class Form3
     ''' </summary>
     Private Sub NumericUpDown16_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown16.ValueChanged
         Dim MojiSen() As String
-        Dim a As Short
+        Dim moto_iroNo As Short
         Dim no As Integer
         Dim sGazou() As String
-        Dim ii As Integer
 
         If p_Drag = True Then Exit Sub
 
@@ -79,7 +78,7 @@ Partial Public Class Form3
         ' 1 to 6 go to color_Change as 0 to 5 and are read back through color_R, color_G, color_B.
         ' 7 to 18 use the fixed table below.
         If NumericUpDown16.Value <= 6 Then
-            a = CInt(Label19.Text)
+            moto_iroNo = CInt(Label19.Text)
 
             color_Change(NumericUpDown16.Value - 1)
 
@@ -104,7 +103,7 @@ Partial Public Class Form3
 
             ' Re-applies Label19's preset so color_R, color_G, color_B end on it rather than on
             ' the one just picked. Label19 must hold a number.
-            color_Change(a - 1)
+            color_Change(moto_iroNo - 1)
 
         Else
             Dim MojiSen_R As Short
@@ -194,10 +193,9 @@ Partial Public Class Form3
     ''' </summary>
     Private Sub NumericUpDown3_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown3.ValueChanged
         Dim MojiSen() As String
-        Dim a As Short
+        Dim moto_iroNo As Short
         Dim no As Integer
         Dim sGazou() As String
-        Dim ii As Integer
 
         If p_Drag = True Then Exit Sub
 
@@ -209,7 +207,7 @@ Partial Public Class Form3
         MojiSen = strMoji(9, moji_Hen_No).Split("/"c)
 
         If NumericUpDown3.Value <= 6 Then
-            a = CInt(Label19.Text)
+            moto_iroNo = CInt(Label19.Text)
 
             color_Change(NumericUpDown3.Value - 1)
 
@@ -230,7 +228,7 @@ Partial Public Class Form3
                 Next
             End If
 
-            color_Change(a - 1)
+            color_Change(moto_iroNo - 1)
 
         Else
             Dim MojiSen_R As Short
@@ -317,10 +315,9 @@ Partial Public Class Form3
     ''' </summary>
     Private Sub NumericUpDown38_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown38.ValueChanged
         Dim MojiSen() As String
-        Dim a As Short
+        Dim moto_iroNo As Short
         Dim no As Integer
         Dim sGazou() As String
-        Dim ii As Integer
 
         If p_Drag = True Then Exit Sub
 
@@ -333,7 +330,7 @@ Partial Public Class Form3
         MojiSen = strMoji(10, moji_Hen_No).Split("/"c)
 
         If NumericUpDown38.Value <= 6 Then
-            a = CInt(Label19.Text)
+            moto_iroNo = CInt(Label19.Text)
 
             color_Change(NumericUpDown38.Value - 1)
 
@@ -352,7 +349,7 @@ Partial Public Class Form3
                 Next
             End If
 
-            color_Change(a - 1)
+            color_Change(moto_iroNo - 1)
 
         Else
             Dim MojiSen_R As Short
