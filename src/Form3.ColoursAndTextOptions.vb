@@ -212,8 +212,7 @@ Partial Public Class Form3
         End If
 
         Dim result As Long = MessageBox.Show(Dir(mySamunaile(0, sumX)) & " の画像を削除しますがよろしいでしょうか？", " 削除", MessageBoxButtons.YesNo)
-        ' 7 is DialogResult.No.
-        If result = 7 Then Exit Sub
+        If result = DialogResult.No Then Exit Sub
 
         ' An image that any strIcon entry is currently showing must not be deleted, so the whole
         ' method stops on the first match.
@@ -370,8 +369,8 @@ Partial Public Class Form3
 
 
         Dim result As Long = MessageBox.Show("ベース画像を白紙化します。", "注意", MessageBoxButtons.YesNo)
-        ' 6 is DialogResult.Yes; blanking sets the base colour to white.
-        If result = 6 Then
+        ' Blanking sets the base colour to white.
+        If result = DialogResult.Yes Then
             back_R = 255
             back_G = 255
             back_B = 255

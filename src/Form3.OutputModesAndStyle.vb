@@ -459,8 +459,7 @@ Partial Public Class Form3
         Dim result As Long
         If cutOn = True Or _repeat > 0 Then
             result = MessageBox.Show("全てクリアされます。編集画像のICON登録や出力などがされてませんが、よろしいでしょうか", "", MessageBoxButtons.YesNo)
-            ' result is a Long, so DialogResult.No is compared as its number.
-            If result = CInt(DialogResult.No) Then
+            If result = DialogResult.No Then
                 Exit Sub
 
             End If
