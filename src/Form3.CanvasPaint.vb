@@ -1,8 +1,6 @@
 Imports System.IO
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
-Imports System.Drawing.Text
-Imports System.Runtime.InteropServices
 
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,5 @@
-Imports System.Drawing.Text
 Imports System.IO
 Imports System.Drawing
-Imports System.Drawing.Imaging
 
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form

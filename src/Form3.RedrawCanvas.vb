@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
 Imports System.IO
 Imports System.Drawing.Text

@@ -1,9 +1,4 @@
-Imports System.Data.OleDb
-Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
-Imports System.Drawing.Text
-Imports System.Runtime.InteropServices
-Imports System.Security.Cryptography
 
 
 Partial Public Class Form3
