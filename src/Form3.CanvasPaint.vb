@@ -465,21 +465,21 @@ Partial Public Class Form3
                         kage_color = New SolidBrush(Color.FromArgb(120, 0, 0, 0))
                     End If
                     Dim kage_moji2 As Int16 = 0
-                    Dim color_R3, color_G3, color_B3 As Int16
-                    color_R3 = Module2.color_R1
-                    color_G3 = Module2.color_G1
-                    color_B3 = Module2.color_B1
+                    Dim hatch_R, hatch_G, hatch_B As Int16
+                    hatch_R = Module2.color_R1
+                    hatch_G = Module2.color_G1
+                    hatch_B = Module2.color_B1
                     ' Label86 holds a HatchStyle number, and the enum's values run 0 to 52. At 53
                     ' or above, style 0 is used with both colours set to color_R1/G1/B1, so the
                     ' hatch paints as a solid colour.
                     If Val(Label86.Text) < 53 Then
                         kage_moji2 = Val(Label86.Text)
-                        color_R3 = Module2.color_R
-                        color_G3 = Module2.color_G
-                        color_B3 = Module2.color_B
+                        hatch_R = Module2.color_R
+                        hatch_G = Module2.color_G
+                        hatch_B = Module2.color_B
                     End If
                     Dim kage_moji As HatchBrush
-                    kage_moji = New HatchBrush(kage_moji2, Color.FromArgb(CInt(kage_tomei), color_R3, color_G3, color_B3), Color.FromArgb(CInt(kage_tomei), color_R1, color_G1, color_B1))
+                    kage_moji = New HatchBrush(kage_moji2, Color.FromArgb(CInt(kage_tomei), hatch_R, hatch_G, hatch_B), Color.FromArgb(CInt(kage_tomei), color_R1, color_G1, color_B1))
                     Dim kage_ura As Pen
                     kage_ura = New Pen(Color.FromArgb(CInt(kage_tomei), color_R1, color_G1, color_B1), kage_size * 2)
                     If kage_moji2 < 53 Then
