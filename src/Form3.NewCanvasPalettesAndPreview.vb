@@ -364,7 +364,7 @@ Partial Public Class Form3
                 ' same colour.
                 W = CSng(i / bitmap.Width * 360)
 
-                L = CSng(1)
+                L = 1
                 c2 = ColorFromHSB(W, 1, L)
                 bitmap.SetPixel(i, j, c2)
 

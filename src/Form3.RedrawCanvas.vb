@@ -183,7 +183,7 @@ Partial Public Class Form3
 
                     Text_Brush = New SolidBrush(Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))))
                     Text_Brush_white = New SolidBrush(Color.FromArgb(255, 255, 255, 255))
-                    waku_Outline = New Pen(Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), CSng(4))
+                    waku_Outline = New Pen(Color.FromArgb(CInt(mySaku(0)), CInt(mySaku(1)), CInt(mySaku(2)), CInt(mySaku(3))), 4)
 
                     Shadow = strMoji(17, i).Split("/"c)
                     OX = CInt(Shadow(0))
