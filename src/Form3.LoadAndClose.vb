@@ -325,9 +325,9 @@ Partial Public Class Form3
         ' GetFiles throws if zukei\sph is missing under Form1.myPath. Subfolders are searched too.
         Dim target_g_map As String = Form1.myPath & "\zukei\sph"
         Dim di As New System.IO.DirectoryInfo(target_g_map)
-        Dim fs As IO.FileInfo() = di.GetFiles("*.png", System.IO.SearchOption.AllDirectories)
+        Dim sph_files As IO.FileInfo() = di.GetFiles("*.png", System.IO.SearchOption.AllDirectories)
         Dim sph_no As Int16 = 0
-        For Each f As IO.FileInfo In fs
+        For Each f As IO.FileInfo In sph_files
             ' The No column is 1-based while Items is indexed from 0, so the file at row 0 shows
             ' 1.
             Me.ListView3.Items.Add(sph_no + 1)
@@ -368,7 +368,6 @@ Partial Public Class Form3
         m.Top = 16
         m.Right = 16
         m.Bottom = 16
-        m = Nothing
 
         ' Set only after every control above has its starting value.
         f3_startFL = True
